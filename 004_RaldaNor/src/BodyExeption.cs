@@ -1,0 +1,20 @@
+using System;
+
+namespace RaldaNor
+
+{
+	/// <summary>
+	/// BodyExeption.
+	/// </summary>
+
+	public class BodyExeption : Exception 
+	{ 
+		public string ExceptionMessage;
+
+		public BodyExeption(string str) 
+		{ 
+			ExceptionMessage = str;
+		}
+
+	}
+}

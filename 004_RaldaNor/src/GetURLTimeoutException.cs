@@ -1,0 +1,21 @@
+using System;
+
+namespace RaldaNor
+
+{
+	/// <summary>
+	/// URLTimeoutException.
+	/// </summary>
+
+	public class GetURLTimeoutException : Exception 
+	{ 
+
+		public string ExceptionMessage;
+
+		public GetURLTimeoutException (string str) 
+		{ 
+			ExceptionMessage = str;
+		}
+
+	}
+}

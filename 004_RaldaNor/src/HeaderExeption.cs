@@ -1,0 +1,19 @@
+using System;
+
+namespace RaldaNor
+
+{
+	/// <summary>
+	/// HeaderExeption.
+	/// </summary>
+	public class HeaderExeption : Exception 
+	{ 
+		public string ExceptionMessage;
+
+		public HeaderExeption(string str) 
+		{ 
+			ExceptionMessage = str;
+		}
+
+	}
+}
