@@ -20,15 +20,15 @@ Partial Public Class TimeSerie
     Friend WithEvents ButtonOK As System.Windows.Forms.Button
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button
     Friend WithEvents GroupHeader As System.Windows.Forms.GroupBox
-    Friend WithEvents LocI As Bradavo_Base.ReadValue
+    Friend WithEvents LocI As Mohid_Base.ReadValue
     Friend WithEvents btnUncheckAll As System.Windows.Forms.Button
-    Friend WithEvents LocJ As Bradavo_Base.ReadValue
+    Friend WithEvents LocJ As Mohid_Base.ReadValue
     Friend WithEvents btnCheckAll As System.Windows.Forms.Button
     Friend WithEvents ButtonExport As System.Windows.Forms.Button
     Friend WithEvents GroupChooseDates As System.Windows.Forms.GroupBox
     Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents NewEndDate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents LocK As Bradavo_Base.ReadValue
+    Friend WithEvents LocK As Mohid_Base.ReadValue
     Friend WithEvents lblInitialDate As System.Windows.Forms.Label
     Friend WithEvents lblTimeUnits As System.Windows.Forms.Label
     Friend WithEvents EndDate As System.Windows.Forms.DateTimePicker
@@ -50,9 +50,9 @@ Partial Public Class TimeSerie
         Me.lblTimeUnits = New System.Windows.Forms.Label
         Me.lblInitialDate = New System.Windows.Forms.Label
         Me.InitialDate = New System.Windows.Forms.DateTimePicker
-        Me.LocK = New Bradavo_Base.ReadValue
-        Me.LocJ = New Bradavo_Base.ReadValue
-        Me.LocI = New Bradavo_Base.ReadValue
+        Me.LocK = New Mohid_Base.ReadValue
+        Me.LocJ = New Mohid_Base.ReadValue
+        Me.LocI = New Mohid_Base.ReadValue
         Me.ChkProperties = New System.Windows.Forms.CheckedListBox
         Me.ButtonOpen = New System.Windows.Forms.Button
         Me.lblNewInitialDate = New System.Windows.Forms.Label

@@ -3,7 +3,7 @@ Option Explicit On
 
 
 Imports System.Windows.Forms
-Imports Bradavo_Base
+Imports Mohid_Base
 Imports System.IO
 
 Partial Public Class TimeSerie
@@ -59,10 +59,10 @@ Partial Public Class TimeSerie
         Success = False
 
         Dim I As Integer
-        Dim ReadTimeSerie As ReadBradavoTimeSerie
+        Dim ReadTimeSerie As ReadMohidTimeSerie
 
         Try
-            ReadTimeSerie = New ReadBradavoTimeSerie(TimeSerieFile)
+            ReadTimeSerie = New ReadMohidTimeSerie(TimeSerieFile)
             LocI.Value = ReadTimeSerie.LocI
             LocJ.Value = ReadTimeSerie.LocJ
             LocK.Value = ReadTimeSerie.LocK

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On 
-Imports Bradavo_Base
+Imports Mohid_Base
 Public Class TimeSerieEditor
     Implements IMessageFilter
 

@@ -479,8 +479,8 @@ Public Class FlowAnalyser
         Form.ChartSpace1.Charts(0).Type = OWC10.ChartChartTypeEnum.chChartTypeScatterLine
         Form.ChartSpace1.Charts(0).Axes(0).HasTitle = True
         Form.ChartSpace1.Charts(0).Axes(1).HasTitle = True
-        Form.ChartSpace1.Charts(0).Axes(0).Title.Caption = "Time"
-        Form.ChartSpace1.Charts(0).Axes(1).Title.Caption = "Data Values"
+        Form.ChartSpace1.Charts(0).Axes(0).Title.Caption = "Data Values"
+        Form.ChartSpace1.Charts(0).Axes(1).Title.Caption = "Time"
 
         Dim XData(XValues.Count - 1) As Object
         Dim YData(XValues.Count - 1) As Object

@@ -40,7 +40,7 @@ Partial Public Class TimeSerieGraph
 
     Private Sub ButtonSaveGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSaveGraph.Click
         If SaveXMLTimeSerie.ShowDialog() = DialogResult.OK Then
-            Dim objOutData As New Bradavo_Base.OutData(SaveXMLTimeSerie.FileName)
+            Dim objOutData As New Mohid_Base.OutData(SaveXMLTimeSerie.FileName)
 
             objOutData.WriteDataLine(ChartSpace1.XMLData)
 
