@@ -421,7 +421,7 @@ Public Class TimeSerieEditor
             ' Exit For right after Remove stops the enumeration of the Collection just changed.
             If TimeS.Node.Text = TimeSeriesTree.SelectedNode.Text Then
                 TimeSeriesList.Remove(TimeS.Node.Text)
-                TimeSeriesTree.Nodes.Remove(TimeS.Node)
+                TimeS.Node.Remove()
                 CheckForTimeSeries()
                 CheckEnableChartButton()
                 Exit For

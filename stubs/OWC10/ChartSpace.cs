@@ -64,7 +64,7 @@ namespace OWC10
 
     public class SeriesCollection : List<Series>
     {
-        public new Series Add() { var s = new Series(); base.Add(s); return s; }
+        public Series Add() { var s = new Series(); base.Add(s); return s; }
     }
 
     public class Axes : List<Axis> { }
@@ -103,7 +103,7 @@ namespace OWC10
 
     public class Charts : List<Chart>
     {
-        public new Chart Add() { var c = new Chart(); base.Add(c); return c; }
+        public Chart Add() { var c = new Chart(); base.Add(c); return c; }
     }
 }
 

@@ -1,0 +1,83 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the dialogs a job opens: each step runs on a timer tick inside the modal loop, in
+''' order. Message boxes left open are answered with their default button.
+''' </summary>
+Friend Module UI
+    Private Steps As New Queue(Of Func(Of Boolean))
+    Private WithEvents Ticker As New Timer With {.Interval = 150}
+
+    ''' <summary>Each step returns False while what it waits for is not open yet.</summary>
+    Sub Answer(ByVal ParamArray Actions() As Func(Of Boolean))
+        For Each Action As Func(Of Boolean) In Actions
+            Steps.Enqueue(Action)
+        Next
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        If Steps.Count > 0 Then
+            If Steps.Peek()() Then Steps.Dequeue()
+        Else
+            ClickMessageBox(Nothing)
+        End If
+    End Sub
+
+    ''' <summary>Enters FileName in an open file dialog and accepts it.</summary>
+    Function PickFile(ByVal Dialog As FileDialog, ByVal FileName As String) As Func(Of Boolean)
+        Return Function()
+                   Dim Form As Form = GetField(Of Form)(Dialog, "form")
+                   If Form Is Nothing OrElse Not Form.Visible Then Return False
+                   GetField(Of ComboBox)(Dialog, "fileNameComboBox").Text = FileName
+                   GetField(Of Button)(Dialog, "openSaveButton").PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Clicks the button with this text in an open message box (Nothing: its default button).</summary>
+    Function ClickMessageBox(ByVal ButtonText As String) As Boolean
+        For Each Form As Form In Application.OpenForms
+            If Form.GetType().Name = "MessageBoxForm" Then
+                For Each Control As Control In Form.Controls
+                    If TypeOf Control Is Button AndAlso (ButtonText Is Nothing AndAlso Control Is Form.AcceptButton OrElse Control.Text = ButtonText) Then
+                        CType(Control, Button).PerformClick()
+                        Return True
+                    End If
+                Next
+                If ButtonText Is Nothing Then Form.Close() : Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Runs Action on the first open form of type T.</summary>
+    Function OnForm(Of T As Form)(ByVal Action As Action(Of T)) As Func(Of Boolean)
+        Return Function()
+                   For Each Form As Form In Application.OpenForms
+                       If TypeOf Form Is T AndAlso Form.Visible Then Action(CType(Form, T)) : Return True
+                   Next
+                   Return False
+               End Function
+    End Function
+
+    Function OpenForm(Of T As Form)() As T
+        For Each Form As Form In Application.OpenForms
+            If TypeOf Form Is T Then Return CType(Form, T)
+        Next
+        Return Nothing
+    End Function
+
+    Function GetField(Of T)(ByVal Owner As Object, ByVal Name As String) As T
+        Dim Type As Type = Owner.GetType()
+        Do While Type.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            Type = Type.BaseType
+        Loop
+        Return CType(Type.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Owner), T)
+    End Function
+
+    Function TempName(ByVal Extension As String) As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & Extension)
+    End Function
+
+End Module
