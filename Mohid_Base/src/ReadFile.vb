@@ -12,7 +12,9 @@ Public Class ReadFile
     Public NewFile As Boolean
 
     Private Box As New TextBox With {.Dock = DockStyle.Fill, .ReadOnly = True}
-    Private ButtonBrowse As New Button With {.Dock = DockStyle.Right, .Width = 30, .Text = "..."}
+    Friend ButtonBrowse As New Button With {.Dock = DockStyle.Right, .Width = 30, .Text = "..."}
+    Friend OpenDialog As New OpenFileDialog
+    Friend SaveDialog As New SaveFileDialog
 
     Public Sub New()
         Controls.Add(Box)
@@ -30,11 +32,10 @@ Public Class ReadFile
     End Property
 
     Private Sub ButtonBrowse_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim Dialog As FileDialog
+        Dim Dialog As FileDialog = OpenDialog
         If NewFile Then
-            Dialog = New SaveFileDialog With {.FileName = NewFileDefaultName}
-        Else
-            Dialog = New OpenFileDialog
+            Dialog = SaveDialog
+            Dialog.FileName = NewFileDefaultName
         End If
         Dialog.Filter = FileFilter
         Dialog.Title = FileID

@@ -55,7 +55,7 @@ namespace OWC10
             else Y = numbers;
         }
 
-        internal IEnumerable<PointF> Points()
+        public IEnumerable<PointF> Points()
         {
             for (int i = 0; i < Math.Min(X.Length, Y.Length); i++)
                 if (X[i].HasValue && Y[i].HasValue && !double.IsNaN(Y[i].Value)) yield return new PointF((float)X[i].Value, (float)Y[i].Value);
@@ -203,7 +203,7 @@ namespace AxOWC10
             var chart = Charts[0];
             var font = SystemFonts.DefaultFont;
             int legendHeight = chart.HasLegend ? 18 * ((chart.SeriesCollection.Count + 2) / 3) : 0;
-            var plot = Rectangle.FromLTRB(area.Left + 70, area.Top + 10, area.Right - 15, area.Bottom - 45 - legendHeight);
+            var plot = Rectangle.FromLTRB(area.Left + 70, area.Top + 22, area.Right - 15, area.Bottom - 45 - legendHeight);
             if (plot.Width < 10 || plot.Height < 10) return;
             Axis yAxis = chart.Axes[0], xAxis = chart.Axes[1];
             double x0 = xAxis.Scaling.Minimum, x1 = xAxis.Scaling.Maximum, y0 = yAxis.Scaling.Minimum, y1 = yAxis.Scaling.Maximum;
@@ -222,7 +222,7 @@ namespace AxOWC10
                 g.DrawString(yv.ToString("G4", CultureInfo.CurrentCulture), font, Brushes.Black, area.Left + 2, plot.Bottom - plot.Height * i / 4 - 7);
             }
             if (xAxis.HasTitle) g.DrawString(xAxis.Title.Caption, font, Brushes.Black, plot.Left + plot.Width / 2 - 40, plot.Bottom + 20);
-            if (yAxis.HasTitle) g.DrawString(yAxis.Title.Caption, font, Brushes.Black, area.Left + 2, plot.Top - 2);
+            if (yAxis.HasTitle) g.DrawString(yAxis.Title.Caption, font, Brushes.Black, area.Left + 2, area.Top + 2);
             var clip = g.Clip;
             g.SetClip(plot);
             for (int s = 0; s < chart.SeriesCollection.Count; s++)
