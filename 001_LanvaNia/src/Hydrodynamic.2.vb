@@ -370,12 +370,6 @@ Partial Public Class Hydrodynamic
         Me.OutputOptions.ShowDialog()
     End Sub
 
-    ''' <summary>
-    ''' This one instance lives as long as this form. ReadDataFile fills its fields, the dialog
-    ''' edits them, and WriteDataFile reads them back. A form shown with ShowDialog is hidden, not
-    ''' disposed, when closed, so it can be shown again.
-    ''' </summary>
-    Private OutputOptions As OutputOptions = New OutputOptions
 
     Private Sub btnBrowseStatistic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseStatistic.Click
         If Me.OpenFileDialog1.ShowDialog = DialogResult.OK Then

@@ -54,7 +54,7 @@ Public Class Simulation
     Private Sub BrowseBathymetry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBathymetry.Click
         ' lProject must be set before Browse is clicked, because browsing starts in the project
         ' folder.
-        OpenFileBathymetry.InitialDirectory = lProject.ProjectDir
+        OpenFileBathymetry.InitialDirectory = Main.lProject.ProjectDir
         If OpenFileBathymetry.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If OpenFileBathymetry.FileName <> "" Then
                 txtBathymetry.Text = OpenFileBathymetry.FileName
@@ -63,7 +63,7 @@ Public Class Simulation
     End Sub
 
     Private Sub BrowseTidal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseTidal.Click
-        OpenFileTidal.InitialDirectory = lProject.ProjectDir
+        OpenFileTidal.InitialDirectory = Main.lProject.ProjectDir
         If OpenFileTidal.ShowDialog() = DialogResult.OK Then
             If OpenFileTidal.FileName <> "" Then
                 txtTidal.Text = OpenFileTidal.FileName
@@ -168,7 +168,7 @@ Public Class Simulation
     Private Sub BrowseSedGridData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseSedGridData.Click
         ' This reuses OpenFileBathymetry, so it shows the bathymetry title and .dat filter and
         ' starts from that dialog's last file.
-        OpenFileBathymetry.InitialDirectory = lProject.ProjectDir
+        OpenFileBathymetry.InitialDirectory = Main.lProject.ProjectDir
         If OpenFileBathymetry.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If OpenFileBathymetry.FileName <> "" Then
                 txtSedimentGridData.Text = OpenFileBathymetry.FileName
