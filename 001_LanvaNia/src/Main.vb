@@ -13,7 +13,7 @@ Public Class Main
     Inherits System.Windows.Forms.Form
 
     Public Declare Unicode Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-    Public Declare Unicode Function FindWindow Lib "user32" Alias "FindWindowW" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+    Public Declare Unicode Function FindWindow Lib "user32" Alias "FindWindowW" (<MarshalAs(UnmanagedType.LPWStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpWindowName As String) As Integer
     Public Declare Unicode Function ShowWindow Lib "user32" (ByVal hwnd As Integer, ByVal nCmdShow As Int16) As Boolean
     Public Declare Unicode Function SetForegroundWindow Lib "user32" (ByVal hwnd As Integer) As Integer
 
@@ -76,7 +76,7 @@ Public Class Main
             lProject.ProjectFile = CmdLine
             ' ProjectDir keeps the trailing backslash (C:\P\a.moh gives C:\P\). Every path in this
             ' form is built by appending a relative name straight onto it.
-            lProject.ProjectDir = CmdLine.Substring(0, CmdLine.LastIndexOf("\") + 1)
+            lProject.ProjectDir = CmdLine.Substring(0, CmdLine.LastIndexOfAny("\/".ToCharArray()) + 1)
             OpenProject(Success)
         End If
     End Sub
@@ -137,7 +137,7 @@ Public Class Main
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             If OpenFileDialog1.FileName <> "" Then
                 lProject.ProjectFile = OpenFileDialog1.FileName
-                lProject.ProjectDir = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+                lProject.ProjectDir = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray()) + 1)
                 OpenProject(Success)
                 If Success Then mnuPreProc_Click(sender, e)
             End If
@@ -291,6 +291,7 @@ Public Class Main
         Dim DataF As OutData = New OutData(lProject.ProjectFile)
         DataF.WriteDataLine("PROJECT_VERSION", "2")
         DataF.WriteDataLine("PROJECT_NAME", lProject.ProjectName)
+        DataF.WriteDataLine("BATCH_FILE", lProject.BatchFile)
         WriteDescription(DataF, lProject.Description)
         For Each Sim1 In Simulations
             DataF.WriteDataLine("<BeginSimulation>")
@@ -675,7 +676,7 @@ Public Class Main
             If ChildNode.TreeType = TreeNodeType.Simulation Then
                 RemoveChildSimulations(ChildNode, True, DeleteFiles)
             ElseIf ChildNode.TreeType = TreeNodeType.Run Then
-                RemoveChildRuns(ChildNode, False, DeleteFiles)
+                RemoveChildRuns(ChildNode, True, DeleteFiles)
             End If
         End If
         If RemoveBrother Then
@@ -684,7 +685,7 @@ Public Class Main
                 If BageNode.TreeType = TreeNodeType.Simulation Then
                     RemoveChildSimulations(BageNode, True, DeleteFiles)
                 ElseIf BageNode.TreeType = TreeNodeType.Run Then
-                    RemoveChildRuns(BageNode, False, DeleteFiles)
+                    RemoveChildRuns(BageNode, True, DeleteFiles)
                 End If
             End If
         End If
@@ -708,7 +709,7 @@ Public Class Main
             End If
         Next
         If Currnode.TreeType = TreeNodeType.Simulation Then
-            TreeView1.Nodes.Remove(Currnode)
+            Currnode.Remove()
         End If
     End Sub
     ''' <summary>
@@ -758,7 +759,7 @@ Public Class Main
             End If
         Next
         If CurrNode.TreeType = TreeNodeType.Run Then
-            TreeView1.Nodes.Remove(CurrNode)
+            CurrNode.Remove()
         End If
     End Sub
     Private Sub TreeView1_AfterSelect_1(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
@@ -849,14 +850,14 @@ Public Class Main
         lProject.ProjectFile = mnuRecent1.Text
         ' With no backslash in the text, as for an empty slot, ProjectDir becomes empty and
         ' OpenProject reports the missing file.
-        lProject.ProjectDir = mnuRecent1.Text.Substring(0, mnuRecent1.Text.LastIndexOf("\") + 1)
+        lProject.ProjectDir = mnuRecent1.Text.Substring(0, mnuRecent1.Text.LastIndexOfAny("\/".ToCharArray()) + 1)
         OpenProject(Success)
         If Success Then mnuPreProc_Click(sender, e)
     End Sub
     Private Sub mnuRecent2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRecent2.Click
         Dim Success As Boolean
         lProject.ProjectFile = mnuRecent2.Text
-        lProject.ProjectDir = mnuRecent2.Text.Substring(0, mnuRecent2.Text.LastIndexOf("\") + 1)
+        lProject.ProjectDir = mnuRecent2.Text.Substring(0, mnuRecent2.Text.LastIndexOfAny("\/".ToCharArray()) + 1)
         OpenProject(Success)
         If Success Then
             mnuPreProc_Click(sender, e)
@@ -870,7 +871,7 @@ Public Class Main
     Private Sub mnuRecent3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRecent3.Click
         Dim Success As Boolean
         lProject.ProjectFile = mnuRecent3.Text
-        lProject.ProjectDir = mnuRecent3.Text.Substring(0, mnuRecent3.Text.LastIndexOf("\") + 1)
+        lProject.ProjectDir = mnuRecent3.Text.Substring(0, mnuRecent3.Text.LastIndexOfAny("\/".ToCharArray()) + 1)
         OpenProject(Success)
         If Success Then
             mnuPreProc_Click(sender, e)
@@ -882,7 +883,7 @@ Public Class Main
     Private Sub mnuRecent4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRecent4.Click
         Dim Success As Boolean
         lProject.ProjectFile = mnuRecent4.Text
-        lProject.ProjectDir = mnuRecent4.Text.Substring(0, mnuRecent4.Text.LastIndexOf("\") + 1)
+        lProject.ProjectDir = mnuRecent4.Text.Substring(0, mnuRecent4.Text.LastIndexOfAny("\/".ToCharArray()) + 1)
         OpenProject(Success)
         If Success Then
             mnuPreProc_Click(sender, e)
