@@ -1,65 +1,7 @@
 Imports LanvaNia
 
 Public Class LanvaNiaTests
-    Implements IDisposable
-
-    Private Folder As String = UI.TempName("")
-    Private W As Main
-
-    Public Sub New()
-        Directory.CreateDirectory(Folder)
-        UI.Answer()
-        W = New Main()
-        W.Show()
-    End Sub
-
-    Private Function Node(ByVal ParamArray Path() As Integer) As myTreeNode
-        Dim Current As TreeNode = W.TreeView1.Nodes(Path(0))
-        For i As Integer = 1 To Path.Length - 1
-            Current = Current.Nodes(Path(i))
-        Next
-        Return CType(Current, myTreeNode)
-    End Function
-
-    Private Sub NewProject(ByVal Name As String)
-        UI.Answer(UI.OnForm(Of Project)(Sub(P)
-                                              P.txtName.Text = Name
-                                              P.txtDir.Text = Folder
-                                              P.txtBatchFile.Text = "model.exe"
-                                              P.ButtonOK.PerformClick()
-                                          End Sub))
-        W.mnuNew.PerformClick()
-    End Sub
-
-    Private Sub InsertSimulation(ByVal Parent As myTreeNode, Optional ByVal Setup As Action(Of Simulation) = Nothing)
-        W.TreeView1.SelectedNode = Parent
-        UI.Answer(UI.OnForm(Of Simulation)(Sub(S)
-                                                 If Setup IsNot Nothing Then Setup(S)
-                                                 S.ButtonOK.PerformClick()
-                                             End Sub))
-        W.mnuInsertSimulation.PerformClick()
-    End Sub
-
-    Private Sub InsertRun(ByVal Parent As myTreeNode)
-        W.TreeView1.SelectedNode = Parent
-        UI.Answer(UI.OnForm(Of Run)(Sub(R) R.ButtonOK.PerformClick()))
-        W.mnuInsertRun.PerformClick()
-    End Sub
-
-    Private Function RunOf(ByVal RunNode As myTreeNode) As Run
-        For Each S As Simulation In Main.Simulations
-            For Each R As Run In S.Runs
-                If S.SimID = RunNode.SimulationID AndAlso R.RunID = RunNode.RunID Then Return R
-            Next
-        Next
-        Return Nothing
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Answer(Function() UI.ClickMessageBox("No"))
-        W.mnuClose.PerformClick()
-        W.Close()
-    End Sub
+    Inherits LanvaNiaWindow
 
     <Fact>
     Public Sub SaveThenOpenGivesBackTheProject()

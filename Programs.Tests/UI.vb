@@ -6,17 +6,22 @@ Imports System.Reflection
 ''' </summary>
 Friend Module UI
     Private Steps As New Queue(Of Func(Of Boolean))
-    Private WithEvents Ticker As New Timer With {.Interval = 150}
+    ' A timer ticks only in the message loops of the thread that started it.
+    <ThreadStatic> Private Ticker As Timer
 
     ''' <summary>Each step returns False while what it waits for is not open yet.</summary>
     Sub Answer(ByVal ParamArray Actions() As Func(Of Boolean))
         For Each Action As Func(Of Boolean) In Actions
             Steps.Enqueue(Action)
         Next
-        Ticker.Start()
+        If Ticker Is Nothing Then
+            Ticker = New Timer With {.Interval = 150}
+            AddHandler Ticker.Tick, AddressOf Ticker_Tick
+            Ticker.Start()
+        End If
     End Sub
 
-    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs)
         If Steps.Count > 0 Then
             If Steps.Peek()() Then Steps.Dequeue()
         Else

@@ -1013,14 +1013,14 @@ Public Class Main
                                 ' missing, so the editor has a file to open.
                                 CreateFileIfNotExists(lProject.ProjectDir & AuxMohModule.DataFile)
                                 LetsRun.StartInfo.FileName = lOptions.TextEditor
-                                LetsRun.StartInfo.Arguments = lProject.ProjectDir & AuxMohModule.DataFile
+                                LetsRun.StartInfo.Arguments = """" & lProject.ProjectDir & AuxMohModule.DataFile & """"
                                 LetsRun.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                                 LetsRun.Start()
                             End If
                         Else
                             CreateFileIfNotExists(lProject.ProjectDir & AuxMohModule.DataFile)
                             LetsRun.StartInfo.FileName = lOptions.TextEditor
-                            LetsRun.StartInfo.Arguments = lProject.ProjectDir & AuxMohModule.DataFile
+                            LetsRun.StartInfo.Arguments = """" & lProject.ProjectDir & AuxMohModule.DataFile & """"
                             LetsRun.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                             LetsRun.Start()
                         End If
@@ -1062,7 +1062,7 @@ Public Class Main
                                  MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Warning")
                             Else
                                 LetsRun.StartInfo.FileName = lOptions.MohidPost
-                                LetsRun.StartInfo.Arguments = ResFile
+                                LetsRun.StartInfo.Arguments = """" & ResFile & """"
                                 LetsRun.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                                 LetsRun.Start()
                             End If
@@ -1091,7 +1091,7 @@ Public Class Main
                              MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Warning")
                         Else
                             LetsRun.StartInfo.FileName = lOptions.GarveTro
-                            LetsRun.StartInfo.Arguments = lProject.ProjectDir & ListView1.SelectedItems(0).SubItems(1).Text
+                            LetsRun.StartInfo.Arguments = """" & lProject.ProjectDir & ListView1.SelectedItems(0).SubItems(1).Text & """"
                             LetsRun.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                             LetsRun.Start()
                         End If

@@ -1,0 +1,127 @@
+Imports System.Reflection
+Imports LanvaNia
+Imports Mohid_Base
+
+''' <summary>Module dialogs, launch, results and tools, through LanvaNia's window.</summary>
+Public Class LanvaNiaToolTests
+    Inherits LanvaNiaWindow
+
+    Private Shared Function StandIn(ByVal Name As String) As String
+        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", Name, "bin", "Debug", "net48", Name & ".exe"))
+    End Function
+
+    Private Shared ReadOnly StartedLog As String = Path.Combine(Path.GetDirectoryName(StandIn("HostProgram")), "started.log")
+
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
+        Process.Start("pkill", "-f HostProgram.exe").WaitForExit()
+    End Sub
+
+    Private Shared Function WaitFor(ByVal FileName As String) As Boolean
+        For i As Integer = 1 To 100
+            If File.Exists(FileName) Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    Private Sub DoubleClickItem(ByVal Text As String)
+        For Each Item As ListViewItem In W.ListView1.Items
+            Item.Selected = (Item.Text = Text)
+        Next
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(W.ListView1, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Sub ProjectWithTwoRuns(ByVal Name As String)
+        NewProject(Name, StandIn("Model"))
+        InsertSimulation(Node(0))
+        InsertRun(Node(0, 0))
+        InsertRun(Node(0, 0, 0))
+    End Sub
+
+    <Fact>
+    Public Sub ModuleDialogsWriteWhatTheyReadBack()
+        ProjectWithTwoRuns("Lima")
+        W.TreeView1.SelectedNode = Node(0, 0, 0)
+        UI.Answer(UI.OnForm(Of Consolidation)(Sub(D)
+                                                    D.txtDT.Text = "0.5"
+                                                    D.ButtonOK.PerformClick()
+                                                End Sub))
+        DoubleClickItem("Consolidation")
+        UI.Answer(UI.OnForm(Of Hydrodynamic)(Sub(D)
+                                                   D.txtUpStream_CenterDif.Text = "0.25"
+                                                   D.ButtonOK.PerformClick()
+                                               End Sub))
+        DoubleClickItem("Hydrodynamic")
+        Dim Data As String = Path.Combine(Folder, "Simulation_1", "data")
+        Dim Again As New Consolidation(Path.Combine(Data, "Consolidation_1.dat"))
+        Again.Show()
+        Assert.Equal("0.5", Again.txtDT.Text)
+        Again.Close()
+        Dim Hydro As New Hydrodynamic(Path.Combine(Data, "Hydrodynamic_1.dat"))
+        Hydro.Show()
+        Assert.Equal("0.25", Hydro.txtUpStream_CenterDif.Text)
+        Hydro.Close()
+
+        ' With the text editor chosen in the options, the data file goes to the editor.
+        File.Delete(StartedLog)
+        Main.lOptions.TextEditor = StandIn("HostProgram")
+        ProjectOptions.OpenMethod = ProjectOptions.OpenMethods.TextEditor
+        DoubleClickItem("Surface")
+        ProjectOptions.OpenMethod = ProjectOptions.OpenMethods.Extern
+        Assert.True(WaitFor(StartedLog))
+        Assert.Contains("Surface_1.dat", File.ReadAllText(StartedLog))
+    End Sub
+
+    <Fact>
+    Public Sub LaunchRunsTheModelAndResultsGoToTheirPrograms()
+        ProjectWithTwoRuns("Faro")
+        UI.Answer(UI.OnForm(Of ExecuteMohid)(Sub(D)
+                                                   D.TreeView1.SelectedNode = D.TreeView1.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                                                   D.ButtonLaunch.PerformClick()
+                                                   D.ButtonClose.PerformClick()
+                                               End Sub))
+        W.mnuLaunch.PerformClick()
+        Dim Res As String = Path.Combine(Folder, "Simulation_1", "res")
+        Assert.True(WaitFor(Path.Combine(Res, "Surface_2.fin5")))
+        Dim Keywords As String = File.ReadAllText(Path.Combine(Folder, "Simulation_1", "exe", ExecuteMohid.KeywordFile))
+        Assert.Contains("IN_CONT_HYDRO : " & Main.lProject.ProjectDir & "Simulation_1\res\Hydrodynamic_1.fin", Keywords)
+        Assert.Contains("OUT_SURFACE : " & Main.lProject.ProjectDir & "Simulation_1\res\Surface_2.hdf", Keywords)
+
+        W.TreeView1.SelectedNode = Node(0, 0, 0, 0)
+        W.mnuPostProc.PerformClick()
+        Assert.Equal(New String() {"Hydrodynamic", "Consolidation", "Surface"}, W.ListView1.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+
+        ' A module result goes to the postprocessor, any other result file to the time series editor.
+        File.Delete(StartedLog)
+        Main.lOptions.MohidPost = StandIn("HostProgram")
+        Main.lOptions.GarveTro = StandIn("HostProgram")
+        DoubleClickItem("Surface")
+        Directory.CreateDirectory(Path.Combine(Res, "Run2"))
+        File.WriteAllText(Path.Combine(Res, "Run2", "flow.srh"), "")
+        W.mnuPostProc.PerformClick()
+        DoubleClickItem("flow.srh")
+        For i As Integer = 1 To 100
+            If File.Exists(StartedLog) AndAlso File.ReadAllLines(StartedLog).Length = 2 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim Started As String = File.ReadAllText(StartedLog)
+        Assert.Contains("Simulation_1\res\Surface_2.hdf5", Started)
+        Assert.Contains("Simulation_1\res\Run2\flow.srh", Started)
+    End Sub
+
+    <Fact>
+    Public Sub ToolsStartTheProgramsOfTheOptions()
+        File.Delete(StartedLog)
+        Main.lOptions.MohidGIS = StandIn("HostProgram")
+        Main.lOptions.MohidScheduler = StandIn("HostProgram")
+        W.mnuBathymViewer.PerformClick()
+        W.mnuScheduler.PerformClick()
+        For i As Integer = 1 To 100
+            If File.Exists(StartedLog) AndAlso File.ReadAllLines(StartedLog).Length = 2 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal(2, File.ReadAllLines(StartedLog).Length)
+    End Sub
+
+End Class

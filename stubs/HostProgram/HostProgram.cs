@@ -1,0 +1,29 @@
+// Stand-in for the host programs LanvaNia starts from its Tools menu and its result list (the
+// postprocessor, the bathymetry viewer and the scheduler), which are not part of this
+// repository. It shows that it was started and with which argument, and adds that line to
+// started.log beside itself.
+using System;
+using System.IO;
+using System.Windows.Forms;
+
+class HostProgram
+{
+    [STAThread]
+    static void Main(string[] args)
+    {
+        string line = "started with: " + string.Join(" ", args);
+        for (int i = 0; ; i++)
+        {
+            try
+            {
+                using (var log = new FileStream(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "started.log"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite))
+                using (var writer = new StreamWriter(log)) writer.WriteLine(line);
+                break;
+            }
+            catch (IOException) when (i < 20) { System.Threading.Thread.Sleep(50); }
+        }
+        var form = new Form { Text = "Host program stand-in", Width = 500, Height = 120 };
+        form.Controls.Add(new Label { Text = line, Dock = DockStyle.Fill });
+        Application.Run(form);
+    }
+}
