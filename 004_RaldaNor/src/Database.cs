@@ -36,7 +36,7 @@ namespace RaldaNor
 			}
 			else
 			{
-				this.connectionString="Server=dbserver.example;Port=5432;User Id=postgres;Password=;Database=CYVOLORData;";
+				this.connectionString=System.Configuration.ConfigurationManager.AppSettings["RemoteDatabase"] ?? "Server=dbserver.example;Port=5432;User Id=postgres;Password=;Database=CYVOLORData;";
 				this.cn = new NpgsqlConnection(connectionString);
 			}
 
@@ -533,7 +533,7 @@ namespace RaldaNor
 		{
 			foreach(string col in cols)
 			{
-				cmd.Parameters.Add("@"+col,NpgsqlDbType.Text,0,col);
+				cmd.Parameters.Add("@"+col,NpgsqlDbType.Unknown,0,col);
 			}
 		}
 

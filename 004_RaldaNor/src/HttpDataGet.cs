@@ -28,7 +28,7 @@ namespace RaldaNor
 			{
 				int tries = i;
 				try{
-					mystream = myclient.OpenRead(url);
+					mystream = new MemoryStream(myclient.DownloadData(url));
 					i=10;
 				}
 				catch(WebException)

@@ -7,7 +7,6 @@ using System.Drawing;
 using System.Data;
 using System.Windows.Forms;
 using System.Threading;
-using RaldaNor.DB_access;
 using RaldaNor.DB_Structure;
 using RaldaNor.html_Parser;
 using RaldaNor.UpdateDialogs;
@@ -586,6 +585,8 @@ namespace RaldaNor
                 // Starts a new build only when no operation thread exists or the last one has
                 // finished.
                 if(this.firstThread==null || !this.firstThread.IsAlive){    
+                    this.getStations = true;
+                    this.getParameters = true;
                     this.firstThread= new System.Threading.Thread(new ThreadStart(this.buildDatabase));
                     this.firstThread.Start();
                 }

@@ -138,10 +138,6 @@ namespace RaldaNor.DB_Structure
 								getparameters, PTT,PBarParametros);
 							STcolection.Add(newStation);
 							PBarEstacoes.PerformStep();
-							// STcolection already holds the new station here, so this break always
-							// fires after the first station of each select.
-							if(STcolection.Count >0)
-								break;
 						}
 					}
 					LocalURL = htmdata.ComonUrl;

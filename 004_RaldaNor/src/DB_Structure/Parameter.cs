@@ -17,7 +17,7 @@ namespace RaldaNor.DB_Structure
 		public Parameter()
 		{
 			StartEnd = new TimeInterval();
-			this.start = new System.DateTime();
+			this.start = System.DateTime.MaxValue;
 			this.end = new System.DateTime();
 		}
 		/// <summary>

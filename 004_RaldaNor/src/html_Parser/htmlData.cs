@@ -9,26 +9,7 @@ using Npgsql;
 
 namespace RaldaNor.html_Parser
 {
-	#region imputGeExp
-	/// <summary>
-	/// The name and value of one form input or select option.
-	/// </summary>
-	struct datapair
-	{
-		public string name;
-		public string valor;
-	}
-	
-	
-	/// <summary>
-	/// key is the select's NAME attribute; OptionsC holds one datapair per option.
-	/// </summary>
-	struct select
-	{
-		public string key;
-		public ArrayList OptionsC;
-	}
-	#endregion
+
 	
 	
 	
