@@ -17,9 +17,9 @@ Public Class LanvaNiaToolTests
         Process.Start("pkill", "-f HostProgram.exe").WaitForExit()
     End Sub
 
-    Private Shared Function WaitFor(ByVal FileName As String) As Boolean
+    Private Shared Function WaitFor(ByVal FileName As String, Optional ByVal Lines As Integer = 0) As Boolean
         For i As Integer = 1 To 100
-            If File.Exists(FileName) Then Return True
+            If File.Exists(FileName) AndAlso File.ReadAllLines(FileName).Length >= Lines Then Return True
             Threading.Thread.Sleep(100)
         Next
         Return False
@@ -97,14 +97,12 @@ Public Class LanvaNiaToolTests
         Main.lOptions.MohidPost = StandIn("HostProgram")
         Main.lOptions.GarveTro = StandIn("HostProgram")
         DoubleClickItem("Surface")
+        Assert.True(WaitFor(StartedLog, 1))
         Directory.CreateDirectory(Path.Combine(Res, "Run2"))
         File.WriteAllText(Path.Combine(Res, "Run2", "flow.srh"), "")
         W.mnuPostProc.PerformClick()
         DoubleClickItem("flow.srh")
-        For i As Integer = 1 To 100
-            If File.Exists(StartedLog) AndAlso File.ReadAllLines(StartedLog).Length = 2 Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        Assert.True(WaitFor(StartedLog, 2))
         Dim Started As String = File.ReadAllText(StartedLog)
         Assert.Contains("Simulation_1\res\Surface_2.hdf5", Started)
         Assert.Contains("Simulation_1\res\Run2\flow.srh", Started)
@@ -116,12 +114,9 @@ Public Class LanvaNiaToolTests
         Main.lOptions.MohidGIS = StandIn("HostProgram")
         Main.lOptions.MohidScheduler = StandIn("HostProgram")
         W.mnuBathymViewer.PerformClick()
+        Assert.True(WaitFor(StartedLog, 1))
         W.mnuScheduler.PerformClick()
-        For i As Integer = 1 To 100
-            If File.Exists(StartedLog) AndAlso File.ReadAllLines(StartedLog).Length = 2 Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal(2, File.ReadAllLines(StartedLog).Length)
+        Assert.True(WaitFor(StartedLog, 2))
     End Sub
 
 End Class

@@ -12,16 +12,7 @@ class HostProgram
     static void Main(string[] args)
     {
         string line = "started with: " + string.Join(" ", args);
-        for (int i = 0; ; i++)
-        {
-            try
-            {
-                using (var log = new FileStream(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "started.log"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite))
-                using (var writer = new StreamWriter(log)) writer.WriteLine(line);
-                break;
-            }
-            catch (IOException) when (i < 20) { System.Threading.Thread.Sleep(50); }
-        }
+        File.AppendAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "started.log"), line + Environment.NewLine);
         var form = new Form { Text = "Host program stand-in", Width = 500, Height = 120 };
         form.Controls.Add(new Label { Text = line, Dock = DockStyle.Fill });
         Application.Run(form);
