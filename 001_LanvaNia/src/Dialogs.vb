@@ -69,40 +69,15 @@ Public Class ImagesToCreate
 
 End Class
 
-''' <summary>Same behaviour as TimeSeriesToCreate, for tidal chart settings files.</summary>
+''' <summary>TimeSeriesToCreate's list, for tidal chart settings files.</summary>
 Public Class TidalChartsToCreate
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents ListView1 As New ListView With {.Location = New Point(8, 16), .Size = New Size(256, 120), .View = View.Details, .FullRowSelect = True, .GridLines = True}
-    Friend WithEvents btnClearAll As New Button With {.Location = New Point(8, 144), .Text = "Clear All"}
-    Friend WithEvents btnClear As New Button With {.Location = New Point(100, 144), .Text = "Clear"}
-    Friend WithEvents btnAdd As New Button With {.Location = New Point(184, 144), .Text = "Add..."}
-    Friend WithEvents btnOK As New Button With {.Location = New Point(60, 184), .Text = "OK", .DialogResult = DialogResult.OK}
-    Friend WithEvents btnCancel As New Button With {.Location = New Point(140, 184), .Text = "Cancel", .DialogResult = DialogResult.Cancel}
-    Friend OpenChart As New OpenFileDialog With {.Title = "Select Tidal Chart Settings...", .Filter = "All Files|*.*"}
+    Inherits TimeSeriesToCreate
 
     Public Sub New()
         Text = "TidalChartsToCreate"
-        FormBorderStyle = FormBorderStyle.FixedSingle
-        ClientSize = New Size(274, 215)
-        ListView1.Columns.Add("Tidal Chart Definition File", 250)
-        Controls.AddRange(New Control() {ListView1, btnClearAll, btnClear, btnAdd, btnOK, btnCancel})
-        AcceptButton = btnOK
-        CancelButton = btnCancel
-    End Sub
-
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If OpenChart.ShowDialog() = DialogResult.OK Then ListView1.Items.Add(New ListViewItem(OpenChart.FileName))
-    End Sub
-
-    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        For Each item As ListViewItem In ListView1.SelectedItems
-            item.Remove()
-        Next
-    End Sub
-
-    Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
-        ListView1.Items.Clear()
+        ColChart.Text = "Tidal Chart Definition File"
+        OpenTSS.Title = "Select Tidal Chart Settings..."
+        OpenTSS.Filter = "All Files|*.*"
     End Sub
 
 End Class
