@@ -432,8 +432,8 @@ namespace RaldaNor
             PBarParametros.Value= 0 ;
             PBarTipos.Value     = 0 ;
             label_Bacia.Text    = "Base de dados construida com sucesso";
-            // Re-enables the Full Build item once the build has finished.
-            this.menuItem2.Enabled=true;
+            // Re-enables the File menu, disabled while the build ran.
+            this.mainMenu1.MenuItems[0].Enabled=true;
         }
 
 

@@ -67,6 +67,10 @@ public class RaldaNorTests : IClassFixture<Site>
         Assert.Equal(new DateTime(2024, 1, 1), flow["datainicio"]);
         Assert.Equal(new DateTime(2024, 1, 10), flow["datafim"]);
         Assert.Equal(10, flow["nvalores"]);
+        // The File menu, disabled during the build, comes back: the database is opened again, then Update.
+        Assert.True(Site.Field<MainMenu>(window, "mainMenu1").MenuItems[0].Enabled);
+        Site.Menu(window, "menuItem8_Click");
+        Assert.True(Site.Field<MenuItem>(window, "menuItem4").Enabled);
     }
 
     [Fact]
@@ -116,7 +120,7 @@ public class RaldaNorTests : IClassFixture<Site>
         Assert.Equal("e", values.Rows[1]["operator"]);
         Assert.Equal("<", values.Rows[3]["operator"]);
         int id = (int)Site.Query("SELECT parametro FROM values LIMIT 1").Rows[0][0];
-        Assert.Equal(10, Count("SELECT nvalores FROM parametro WHERE id = " + id));
+        Assert.Equal(10, Count("SELECT nvalores FROM parametro WHERE id = (SELECT parametro FROM values LIMIT 1)"));
 
         // The public call: only values newer than the last stored one are added.
         Site.Execute("DELETE FROM values WHERE data > '2024-01-07'");
