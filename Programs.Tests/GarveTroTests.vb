@@ -71,7 +71,8 @@ Public Class GarveTroTests
         Dim TS As New TimeSerie(Source, ok)
         Assert.True(ok)
         TS.Show()
-        TS.NewInitialDate.Value = New Date(2005, 1, 1, 6, 0, 0)
+        ' The window starts between the records of 00:00 and 06:00.
+        TS.NewInitialDate.Value = New Date(2005, 1, 1, 3, 0, 0)
         TS.NewEndDate.Value = New Date(2005, 1, 1, 18, 0, 0)
         TS.ChkProperties.SetItemChecked(1, True)
         UI.Answer(UI.PickFile(TS.SaveFileDialog, Target))
@@ -88,6 +89,27 @@ Public Class GarveTroTests
     End Sub
 
     <Fact>
+    Public Sub OpenFileStartsTheTextEditorOnTheSeries()
+        Dim Source As String = WriteSerie(UI.TempName(""), "flow.srw")
+        Dim ok As Boolean
+        Dim TS As New TimeSerie(Source, ok)
+        TS.Show()
+        ' GarveTro runs from its folder, where the build put the text editor stand-in as notepad.exe.
+        Dim Folder As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_GarveTro", "src", "bin", "Debug", "net48"))
+        Dim Log As String = Path.Combine(Folder, "started.log")
+        File.Delete(Log)
+        Dim Before As Integer() = UI.Running("notepad.exe")
+        Dim Here As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Folder
+        TS.ButtonOpen.PerformClick()
+        Environment.CurrentDirectory = Here
+        Assert.True(UI.WaitFor(Log, 1))
+        Assert.Contains(Source, File.ReadAllText(Log))
+        UI.EndStarted("notepad.exe", Before)
+        TS.Close()
+    End Sub
+
+    <Fact>
     Public Sub EndBeforeStartIsRefused()
         Dim ok As Boolean
         Dim TS As New TimeSerie(WriteSerie(UI.TempName(""), "flow.srw"), ok)
@@ -98,6 +120,7 @@ Public Class GarveTroTests
         TS.ButtonOK.PerformClick()
         Assert.Equal(TS.InitialDate.Value, TS.NewInitialDate.Value)
         Assert.Equal(TS.EndDate.Value, TS.NewEndDate.Value)
+        TS.ChkProperties.SetItemChecked(1, True)
         TS.btnUncheckAll.PerformClick()
         Assert.Equal(0, TS.ChkProperties.CheckedItems.Count)
         TS.Close()

@@ -32,17 +32,17 @@ Public Class ZensaTorTests
         Analyser.ComboObserved.SelectedIndex = 1
         Analyser.ComboModel.SelectedIndex = 1
 
-        ' Samples at the origin and at every record up to the end date: observed 1 1 2 3 4 and
-        ' model 2 2 2 4 4, worked by hand.
+        ' Samples at every record of the observed file up to the end date: observed 1 2 3 4 and
+        ' model 2 2 4 4, worked by hand.
         UI.Answer(Function() UI.ClickMessageBox("OK"), Function() UI.ClickMessageBox("OK"))
         Analyser.btnProcess.PerformClick()
-        Assert.Equal("2.20000", Analyser.LblObsAvgAll.Text)
-        Assert.Equal("2.80000", Analyser.LblModAvgAll.Text)
-        Assert.Equal("0.60000", Analyser.LblBIASAll.Text)
-        Assert.Equal("0.86603", Analyser.LblRMSEAll.Text)
-        Assert.Equal("0.82843", Analyser.LblR2All.Text)
-        Assert.Equal("0.55882", Analyser.LblMEAll.Text)
-        Assert.Equal(5, Analyser.AxChartAll.Charts(0).SeriesCollection(0).Points().Count())
+        Assert.Equal("2.50000", Analyser.LblObsAvgAll.Text)
+        Assert.Equal("3.00000", Analyser.LblModAvgAll.Text)
+        Assert.Equal("0.50000", Analyser.LblBIASAll.Text)
+        Assert.Equal("0.81650", Analyser.LblRMSEAll.Text)
+        Assert.Equal("0.80000", Analyser.LblR2All.Text)
+        Assert.Equal("0.60000", Analyser.LblMEAll.Text)
+        Assert.Equal(4, Analyser.AxChartAll.Charts(0).SeriesCollection(0).Points().Count())
 
         Analyser.btnTSAllValues.PerformClick()
         Dim Graph As TimeSerieGraph = UI.OpenForm(Of TimeSerieGraph)()

@@ -198,7 +198,7 @@ Partial Public Class TimeSerie
             OutputFile.WriteDataLine("Bradavo time serie exported file")
             OutputFile.WriteDataLine("Original file", TimeSerieFile)
             OutputFile.WriteBlankLine()
-            OutputFile.WriteDataLine("SERIE_INITIAL_DATA", NewInitialDate.Value)
+            OutputFile.WriteDataLine("SERIE_INITIAL_DATA", DateTime(CInt(LowerBound)))
             OutputFile.WriteDataLine("LOCALIZATION_I", LocI.Value)
             OutputFile.WriteDataLine("LOCALIZATION_J", LocJ.Value)
             OutputFile.WriteDataLine("LOCALIZATION_K", LocK.Value)

@@ -91,7 +91,7 @@ Public Class FlowAnalyser
         Dim ActualDate As Date = StartDate.Value
         Dim ActualDay As Date = StartDate.Value
         Dim ActualMonth As Date = StartDate.Value
-        Dim Index As Integer = 0
+        Dim Index As Integer = 1
 
         Dim DateModel1 As Date
         Dim DateModel2 As Date
@@ -158,8 +158,8 @@ Public Class FlowAnalyser
                     ' sample counts.
                     XDay.Add(New ValuePair(SelectedDate, ObservedSumDay / ObservedCounterDay))
                     'Search for first val in the model TS that has the same day
-                    Dim IndexTime As Integer = 0
-                    ' The search restarts from index 0 for every bucket.
+                    Dim IndexTime As Integer = 1
+                    ' The search restarts from the first record for every bucket.
                     While SelectedDate > ObsTS.DateTime(IndexTime)
                         IndexTime += 1
                     End While
@@ -209,7 +209,7 @@ Public Class FlowAnalyser
 
                 If ObservedCounterMonth > 0 Then
                     XMonth.Add(New ValuePair(SelectedDate, ObservedSumMonth / ObservedCounterMonth))
-                    Dim IndexTime As Integer = 0
+                    Dim IndexTime As Integer = 1
                     'Seach for first val in the model TS that has the same month
                     While SelectedDate > ObsTS.DateTime(IndexTime)
                         IndexTime += 1

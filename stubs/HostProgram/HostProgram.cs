@@ -1,7 +1,7 @@
 // Stand-in for the host programs LanvaNia starts from its Tools menu and its result list (the
-// postprocessor, the bathymetry viewer and the scheduler), which are not part of this
-// repository. It shows that it was started and with which argument, and adds that line to
-// started.log beside itself.
+// postprocessor, the bathymetry viewer and the scheduler), and for the text editor GarveTro starts
+// as notepad.exe, which are not part of this repository. It shows that it was started and with
+// which argument, and adds that line to started.log beside itself.
 using System;
 using System.IO;
 using System.Windows.Forms;

@@ -1,7 +1,7 @@
 // Stand-in for the Windows COM chart control (AxOWC10.AxChartSpace and the OWC10 enums), which
 // cannot run here. It keeps only what the programs touch and draws the series it is given: lines
-// or markers scaled to the axes, axis titles and an optional legend. Charts are saved as XML and
-// pictures as GIF or JPEG.
+// or markers scaled to the axes, axis titles and an optional legend, redrawn when an axis's scaling
+// or a series's data changes. Charts are saved as XML and pictures as GIF or JPEG.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -27,8 +27,9 @@ namespace OWC10
     {
         internal double? min, max;
         internal Func<double> autoMin = () => 0, autoMax = () => 1;
-        public double Minimum { get { return min ?? autoMin(); } set { min = value; } }
-        public double Maximum { get { return max ?? autoMax(); } set { max = value; } }
+        internal Action changed = () => { };
+        public double Minimum { get { return min ?? autoMin(); } set { min = value; changed(); } }
+        public double Maximum { get { return max ?? autoMax(); } set { max = value; changed(); } }
     }
 
     /// <summary>Axes(0) is the vertical axis (Position -3), Axes(1) the horizontal one (-2).</summary>
@@ -46,6 +47,7 @@ namespace OWC10
         public string Caption = "";
         internal double?[] X = new double?[0], Y = new double?[0];
         internal bool XDates;
+        internal Action changed = () => { };
 
         public void SetData(ChartDimensionsEnum Dimension, object DataSourceIndex, object Data)
         {
@@ -53,6 +55,7 @@ namespace OWC10
             var numbers = values.Select(v => v == null ? (double?)null : v is DateTime ? ((DateTime)v).ToOADate() : Convert.ToDouble(v)).ToArray();
             if (Dimension == ChartDimensionsEnum.chDimXValues) { X = numbers; XDates = values.Any(v => v is DateTime); }
             else Y = numbers;
+            changed();
         }
 
         public IEnumerable<PointF> Points()
@@ -64,7 +67,8 @@ namespace OWC10
 
     public class SeriesCollection : List<Series>
     {
-        public Series Add() { var s = new Series(); base.Add(s); return s; }
+        internal Action changed = () => { };
+        public Series Add() { var s = new Series { changed = changed }; base.Add(s); return s; }
     }
 
     public class Axes : List<Axis> { }
@@ -77,10 +81,13 @@ namespace OWC10
         public Axes Axes = new Axes();
         public SeriesCollection SeriesCollection = new SeriesCollection();
 
-        public Chart()
+        /// <summary>Changed is called when an axis's scaling or a series's data changes.</summary>
+        public Chart(Action changed)
         {
             Axes.Add(new Axis { Position = -3 });
             Axes.Add(new Axis { Position = -2 });
+            SeriesCollection.changed = changed;
+            foreach (var axis in Axes) axis.Scaling.changed = changed;
             SetAuto(Axes[0], p => p.Y);
             SetAuto(Axes[1], p => p.X);
         }
@@ -103,7 +110,8 @@ namespace OWC10
 
     public class Charts : List<Chart>
     {
-        public Chart Add() { var c = new Chart(); base.Add(c); return c; }
+        internal Action changed = () => { };
+        public Chart Add() { var c = new Chart(changed); base.Add(c); return c; }
     }
 }
 
@@ -123,7 +131,7 @@ namespace AxOWC10
 
         static readonly Color[] Colours = { Color.Blue, Color.Red, Color.Green, Color.DarkOrange, Color.Purple, Color.Teal, Color.Brown };
 
-        public AxChartSpace() { BackColor = Color.White; DoubleBuffered = true; ResizeRedraw = true; }
+        public AxChartSpace() { BackColor = Color.White; DoubleBuffered = true; ResizeRedraw = true; Charts.changed = Invalidate; }
 
         public void BeginInit() { }
         public void EndInit() { }
