@@ -12,18 +12,12 @@ Public Class LanvaNiaToolTests
 
     Private Shared ReadOnly StartedLog As String = Path.Combine(Path.GetDirectoryName(StandIn("HostProgram")), "started.log")
 
+    Private ReadOnly Before As Integer() = UI.Running("HostProgram.exe")
+
     Public Overrides Sub Dispose()
         MyBase.Dispose()
-        Process.Start("pkill", "-f HostProgram.exe").WaitForExit()
+        UI.EndStarted("HostProgram.exe", Before)
     End Sub
-
-    Private Shared Function WaitFor(ByVal FileName As String, Optional ByVal Lines As Integer = 0) As Boolean
-        For i As Integer = 1 To 100
-            If File.Exists(FileName) AndAlso File.ReadAllLines(FileName).Length >= Lines Then Return True
-            Threading.Thread.Sleep(100)
-        Next
-        Return False
-    End Function
 
     Private Sub DoubleClickItem(ByVal Text As String)
         For Each Item As ListViewItem In W.ListView1.Items

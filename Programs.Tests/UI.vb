@@ -81,6 +81,29 @@ Friend Module UI
         Return CType(Type.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Owner), T)
     End Function
 
+    Function WaitFor(ByVal FileName As String, Optional ByVal Lines As Integer = 0) As Boolean
+        For i As Integer = 1 To 100
+            If File.Exists(FileName) AndAlso File.ReadAllLines(FileName).Length >= Lines Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Ids of the running processes whose command line holds Name.</summary>
+    Function Running(ByVal Name As String) As Integer()
+        Dim Pgrep As Process = Process.Start(New ProcessStartInfo("pgrep", "-f " & Name) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Ids As Integer() = Pgrep.StandardOutput.ReadToEnd().Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Select(AddressOf Integer.Parse).ToArray()
+        Pgrep.WaitForExit()
+        Return Ids
+    End Function
+
+    ''' <summary>Ends, by id, the processes holding Name that were not running Before.</summary>
+    Sub EndStarted(ByVal Name As String, ByVal Before As Integer())
+        For Each Id As Integer In Running(Name).Except(Before)
+            Process.Start("kill", Id.ToString()).WaitForExit()
+        Next
+    End Sub
+
     Function TempName(ByVal Extension As String) As String
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & Extension)
     End Function
