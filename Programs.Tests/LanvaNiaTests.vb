@@ -36,6 +36,9 @@ Public Class LanvaNiaTests
         W.mnuExpandTree.PerformClick()
         Assert.True(Node(0, 0, 1).IsExpanded)
         W.mnuSave.PerformClick()
+        ' A comment typed after saving is stored by Close, which then asks to save.
+        W.RichTextBox1.Text = "simulation one"
+        UI.Answer(Function() UI.ClickMessageBox("Yes"))
         W.mnuClose.PerformClick()
         Assert.Equal(0, W.TreeView1.Nodes.Count)
         Assert.Equal(0, Main.Simulations.Count)
@@ -51,6 +54,7 @@ Public Class LanvaNiaTests
         Assert.Equal("Run_1", Node(0, 0, 1).Text)
         Assert.Equal("Run_2", Node(0, 0, 1, 0).Text)
         Dim Sim1 As Simulation = Main.Simulations(1)
+        Assert.Equal("simulation one", Sim1.Description)
         Assert.Equal("bat.dat", Sim1.txtBathymetry.Text)
         Assert.Equal("db.tss", Sim1.DlgTimeSeriesToExport.ListView1.Items(0).Text)
         Assert.Equal("ts.tss", Sim1.DlgTimeSeriesToCreate.ListView1.Items(0).Text)
@@ -65,10 +69,16 @@ Public Class LanvaNiaTests
         Child.ReadDataFile()
         Assert.Equal(Father.StartDate.Value.AddDays(2), Child.EndDate.Value)
 
-        ' Recent: open again from the recent list after closing.
+        ' Recent: open again from the recent list after closing without saving a typed comment,
+        ' which goes into no node of the project opened next.
+        W.TreeView1.SelectedNode = Node(0, 0, 1, 0)
+        W.RichTextBox1.Text = "discarded"
+        UI.Answer(Function() UI.ClickMessageBox("No"))
         W.mnuClose.PerformClick()
         W.mnuRecent1.PerformClick()
         Assert.Equal(2, Main.Simulations.Count)
+        W.TreeView1.SelectedNode = Node(0)
+        Assert.Equal("child run", RunOf(Node(0, 0, 1, 0)).Description)
     End Sub
 
     <Fact>
@@ -77,10 +87,14 @@ Public Class LanvaNiaTests
         InsertSimulation(Node(0))
         InsertRun(Node(0, 0))
         InsertRun(Node(0, 0))
+        InsertSimulation(Node(0))
+        W.TreeView1.SelectedNode = Node(0, 0)
+        W.RichTextBox1.Text = "second"
+        W.TreeView1.SelectedNode = Node(0, 1)
+        W.RichTextBox1.Text = "deleted with its simulation"
         Dim Model1 As String = Path.Combine(Folder, "Simulation_1", "data", "Model_1.dat")
         Dim Model2 As String = Path.Combine(Folder, "Simulation_1", "data", "Model_2.dat")
         Assert.True(File.Exists(Model1) And File.Exists(Model2))
-        W.TreeView1.SelectedNode = Node(0, 0)
         UI.Answer(UI.OnForm(Of RemoveItems)(Sub(D)
                                                   D.chkDeleteFiles.Checked = True
                                                   D.btnOK.PerformClick()
@@ -89,8 +103,17 @@ Public Class LanvaNiaTests
         Assert.False(File.Exists(Model1))
         Assert.False(File.Exists(Model2))
         Assert.True(Directory.Exists(Path.Combine(Folder, "Simulation_1")))
-        Assert.Equal(0, Node(0).Nodes.Count)
-        Assert.Equal(0, Main.Simulations.Count)
+        Assert.Equal(1, Node(0).Nodes.Count)
+        Assert.Equal(1, Main.Simulations.Count)
+
+        ' Selecting another node stores nothing from the deleted one; a new simulation takes an
+        ' ID no other holds, and its run goes into its own folder.
+        W.TreeView1.SelectedNode = Node(0)
+        Assert.Equal("second", CType(Main.Simulations(1), Simulation).Description)
+        InsertSimulation(Node(0))
+        Assert.NotEqual(Node(0, 0).SimulationID, Node(0, 1).SimulationID)
+        InsertRun(Node(0, 0))
+        Assert.True(File.Exists(Path.Combine(Folder, "Simulation_3", "data", "Model_1.dat")))
     End Sub
 
     <Fact>

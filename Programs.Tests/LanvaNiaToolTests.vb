@@ -57,6 +57,37 @@ Public Class LanvaNiaToolTests
         Assert.Equal("0.25", Hydro.txtUpStream_CenterDif.Text)
         Hydro.Close()
 
+        ' Each dialog opens again in the same session with what it wrote: two surface properties
+        ' (the first time it says that its file does not exist yet), and the hydrodynamic file's
+        ' input tab enabled as its box is ticked.
+        Dim AddProperty = Function(Name As String) UI.OnForm(Of Surface)(Sub(D)
+                                                                                D.ComboBox1.Text = Name
+                                                                                D.BeginInvoke(New Action(AddressOf D.ButtonAdd.PerformClick))
+                                                                            End Sub)
+        UI.Answer(Function() UI.ClickMessageBox("OK"), AddProperty("CO2"), UI.OnForm(Of SurfaceProperty)(Sub(P) P.ButtonOK.PerformClick()),
+                  AddProperty("O2"), UI.OnForm(Of SurfaceProperty)(Sub(P) P.ButtonOK.PerformClick()),
+                  UI.OnForm(Of Surface)(Sub(D) D.ButtonOK.PerformClick()))
+        DoubleClickItem("Surface")
+        Dim Listed As String() = Nothing
+        UI.Answer(UI.OnForm(Of Surface)(Sub(D)
+                                              Listed = D.ListBox1.Items.Cast(Of String).ToArray()
+                                              D.ButtonCancel.PerformClick()
+                                          End Sub))
+        DoubleClickItem("Surface")
+        Assert.Equal(New String() {"CO2", "O2"}, Listed)
+        UI.Answer(UI.OnForm(Of HydrodynamicFile)(Sub(D)
+                                                       D.chkInput.Checked = True
+                                                       D.ButtonOK.PerformClick()
+                                                   End Sub))
+        DoubleClickItem("HydrodynamicFile")
+        Dim InputTab As Boolean
+        UI.Answer(UI.OnForm(Of HydrodynamicFile)(Sub(D)
+                                                       InputTab = D.TabInput.Enabled
+                                                       D.ButtonCancel.PerformClick()
+                                                   End Sub))
+        DoubleClickItem("HydrodynamicFile")
+        Assert.True(InputTab)
+
         ' With the text editor chosen in the options, the data file goes to the editor.
         File.Delete(StartedLog)
         Main.lOptions.TextEditor = StandIn("HostProgram")
@@ -70,14 +101,23 @@ Public Class LanvaNiaToolTests
     <Fact>
     Public Sub LaunchRunsTheModelAndResultsGoToTheirPrograms()
         ProjectWithTwoRuns("Faro")
+        Dim Res As String = Path.Combine(Folder, "Simulation_1", "res")
+        UI.Answer(UI.OnForm(Of ExecuteMohid)(Sub(D)
+                                                   D.TreeView1.SelectedNode = D.TreeView1.Nodes(0).Nodes(0).Nodes(0)
+                                                   D.ButtonLaunch.PerformClick()
+                                                   D.ButtonClose.PerformClick()
+                                               End Sub))
+        W.mnuLaunch.PerformClick()
+        Assert.True(WaitFor(Path.Combine(Res, "Surface_1.fin5")))
         UI.Answer(UI.OnForm(Of ExecuteMohid)(Sub(D)
                                                    D.TreeView1.SelectedNode = D.TreeView1.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
                                                    D.ButtonLaunch.PerformClick()
                                                    D.ButtonClose.PerformClick()
                                                End Sub))
         W.mnuLaunch.PerformClick()
-        Dim Res As String = Path.Combine(Folder, "Simulation_1", "res")
-        Assert.True(WaitFor(Path.Combine(Res, "Surface_2.fin5")))
+        ' The child run continues from its father's final file.
+        Assert.True(WaitFor(Path.Combine(Res, "Surface_2.fin5"), 3))
+        Assert.Contains("Surface_1.fin5", File.ReadAllText(Path.Combine(Res, "Surface_2.fin5")))
         Dim Keywords As String = File.ReadAllText(Path.Combine(Folder, "Simulation_1", "exe", ExecuteMohid.KeywordFile))
         Assert.Contains("IN_CONT_HYDRO : " & Main.lProject.ProjectDir & "Simulation_1\res\Hydrodynamic_1.fin", Keywords)
         Assert.Contains("OUT_SURFACE : " & Main.lProject.ProjectDir & "Simulation_1\res\Surface_2.hdf", Keywords)

@@ -71,16 +71,16 @@ Public Class HydrodynamicFile
 
 
     Private Sub HydrodynamicFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The tabs start disabled to match the unchecked boxes. Only a stored true value
-        ' re-enables them, through CheckedChanged.
-        TabInput.Enabled = False
-        TabOutput.Enabled = False
         Try
             ReadDataFile()
         Catch ex As Exception
             ' Any values read before the failure stay in the controls.
             MsgBox("Error Reading " & DataFile, MsgBoxStyle.Critical, "Error")
         End Try
+        ' Each tab follows its box as read. CheckedChanged is not raised when a box keeps its
+        ' value, as on a second Load of the same form under Mono.
+        TabInput.Enabled = chkInput.Checked
+        TabOutput.Enabled = chkOutput.Checked
     End Sub
 
     Private Sub ReadDataFile()

@@ -84,7 +84,8 @@ Public Class Main
 #Region "Project Menu"
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
-        ' Ask only when an open project has unsaved changes.
+        ' Ask only when an open project has unsaved changes, the comment box included.
+        GetDescription()
         If (Not ProjectFileUpToDate And ProjectFileOpen) Then
             If MsgBox("Save Project File?", vbYesNo + vbQuestion, "Exit Project") = vbYes Then
                 SaveProjectFile()
@@ -609,6 +610,8 @@ Public Class Main
     End Sub 'Form load
 
     Private Sub mnuClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClose.Click
+        ' The comment box is stored first, so an edited comment counts as a change.
+        GetDescription()
         If Not ProjectFileUpToDate Then
             ' Cancel keeps the project open; Yes saves and No discards before the tree is cleared.
             Select Case MsgBox("Save Project File?", vbYesNoCancel + vbQuestion, "Exit Project")
@@ -634,12 +637,15 @@ Public Class Main
             RemoveChildSimulations(tmpSim.TNode, False, False, False)
         End While
         TreeView1.Nodes.Clear()
+        ' No node of the closed project stays current, or its comment would go to the next one.
+        CurrentTreeNode = Nothing
         CurrentState = State.None
         SetMenuStates()
     End Sub 'Close Project
 
     Private Sub Main_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
         ' Also reached from Exit, which has already asked and marked the project up to date.
+        GetDescription()
         If Not ProjectFileUpToDate Then
             If MsgBox("Save Project File?", vbYesNo + vbQuestion, "Exit Project") = vbYes Then
                 SaveProjectFile()
@@ -1205,10 +1211,13 @@ Public Class Main
     Private Sub mnuInsertSimulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInsertSimulation.Click
         Dim AuxSim As New Simulation
         AuxSim.PrevID = CurrentTreeNode.SimulationID
-        ' SimID and the default name follow the collection size: with 2 simulations the new one
-        ' gets ID 3 and Simulation_3.
-        AuxSim.SimID = Simulations.Count + 1
-        AuxSim.txtSimulationName.Text = "Simulation_" & Format(Simulations.Count + 1, "G")
+        ' SimID is one above the highest ID in use, and the default name follows it: with
+        ' simulations 1 and 3 the new one gets ID 4 and Simulation_4.
+        AuxSim.SimID = 1
+        For Each Sim1 As Simulation In Simulations
+            If Sim1.SimID >= AuxSim.SimID Then AuxSim.SimID = Sim1.SimID + 1
+        Next
+        AuxSim.txtSimulationName.Text = "Simulation_" & Format(AuxSim.SimID, "G")
         If AuxSim.ShowDialog(Me) = DialogResult.OK Then
             'Simulation at selected tree node
             Dim Dir As String
@@ -1385,18 +1394,19 @@ Public Class Main
                     For Each Simulation1 In Simulations
                         If Simulation1.SimID = CurrentTreeNode.SimulationID Then Exit For
                     Next
-                    If IsNothing(Simulation1) Then Exit Sub
+                    ' For Each leaves the last item when nothing matches: no such node, nothing stored.
+                    If IsNothing(Simulation1) OrElse Simulation1.SimID <> CurrentTreeNode.SimulationID Then Exit Sub
                     If Simulation1.Description <> RichTextBox1.Text Then ProjectFileUpToDate = False
                     Simulation1.Description = RichTextBox1.Text
                 Case TreeNodeType.Run
                     For Each Simulation1 In Simulations
                         If Simulation1.SimID = CurrentTreeNode.SimulationID Then Exit For
                     Next
-                    If IsNothing(Simulation1) Then Exit Sub
+                    If IsNothing(Simulation1) OrElse Simulation1.SimID <> CurrentTreeNode.SimulationID Then Exit Sub
                     For Each Run1 In Simulation1.Runs
                         If Run1.RunID = CurrentTreeNode.RunID Then Exit For
                     Next
-                    If IsNothing(Run1) Then Exit Sub
+                    If IsNothing(Run1) OrElse Run1.RunID <> CurrentTreeNode.RunID Then Exit Sub
                     If Run1.Description <> RichTextBox1.Text Then ProjectFileUpToDate = False
                     Run1.Description = RichTextBox1.Text
             End Select

@@ -1,6 +1,7 @@
 ''' <summary>
-''' One run of a simulation: its name and time settings, kept in the run's "Model" data file
-''' (this dialog is that module's dialog), and its modules with their data and result files.
+''' One run of a simulation: its name, kept in the project file (RUN_NAME), its time settings,
+''' kept in the run's "Model" data file (this dialog is that module's dialog), and its modules
+''' with their data and result files.
 ''' </summary>
 Public Class Run
     Inherits System.Windows.Forms.Form

@@ -54,6 +54,9 @@ Public Class Surface
     End Sub
 
     Private Sub Surface_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Load is raised on every ShowDialog under Mono: the list is emptied before the file is
+        ' read again.
+        ButtonClearAll_Click(sender, e)
         Try
             ' Read errors are reported but loading goes on. The dialog opens with whatever
             ' properties were fully read before the failure.
@@ -374,18 +377,8 @@ Public Class Surface
     End Sub
 
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
-        ' The file is written before the form closes. The button's DialogResult of OK closes the
-        ' form after this handler.
+        ' The button's DialogResult of OK closes the form; the properties stay listed until the
+        ' next Load, so Closing may come first (as under Mono).
         WriteDataFile()
-        Me.Finalize()
-    End Sub
-
-    Private Sub Surface_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim index As Integer
-        For index = 1 To SurfaceProperties.Count
-            ' Empties the collection in the same way as Clear All, with the count read once at the
-            ' start.
-            SurfaceProperties.Remove(1)
-        Next
     End Sub
 End Class
