@@ -33,6 +33,16 @@ Public Class LanvaNiaToolTests
         InsertRun(Node(0, 0, 0))
     End Sub
 
+    ''' <summary>Launches the run that Pick finds from the first run in the launch dialog's tree.</summary>
+    Private Sub Launch(ByVal Pick As Func(Of TreeNode, TreeNode))
+        UI.Answer(UI.OnForm(Of ExecuteMohid)(Sub(D)
+                                                   D.TreeView1.SelectedNode = Pick(D.TreeView1.Nodes(0).Nodes(0).Nodes(0))
+                                                   D.ButtonLaunch.PerformClick()
+                                                   D.ButtonClose.PerformClick()
+                                               End Sub))
+        W.mnuLaunch.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ModuleDialogsWriteWhatTheyReadBack()
         ProjectWithTwoRuns("Lima")
@@ -102,19 +112,9 @@ Public Class LanvaNiaToolTests
     Public Sub LaunchRunsTheModelAndResultsGoToTheirPrograms()
         ProjectWithTwoRuns("Faro")
         Dim Res As String = Path.Combine(Folder, "Simulation_1", "res")
-        UI.Answer(UI.OnForm(Of ExecuteMohid)(Sub(D)
-                                                   D.TreeView1.SelectedNode = D.TreeView1.Nodes(0).Nodes(0).Nodes(0)
-                                                   D.ButtonLaunch.PerformClick()
-                                                   D.ButtonClose.PerformClick()
-                                               End Sub))
-        W.mnuLaunch.PerformClick()
+        Launch(Function(Father) Father)
         Assert.True(WaitFor(Path.Combine(Res, "Surface_1.fin5")))
-        UI.Answer(UI.OnForm(Of ExecuteMohid)(Sub(D)
-                                                   D.TreeView1.SelectedNode = D.TreeView1.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
-                                                   D.ButtonLaunch.PerformClick()
-                                                   D.ButtonClose.PerformClick()
-                                               End Sub))
-        W.mnuLaunch.PerformClick()
+        Launch(Function(Father) Father.Nodes(0))
         ' The child run continues from its father's final file.
         Assert.True(WaitFor(Path.Combine(Res, "Surface_2.fin5"), 3))
         Assert.Contains("Surface_1.fin5", File.ReadAllText(Path.Combine(Res, "Surface_2.fin5")))
