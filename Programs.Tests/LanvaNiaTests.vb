@@ -106,14 +106,22 @@ Public Class LanvaNiaTests
         Assert.Equal(1, Node(0).Nodes.Count)
         Assert.Equal(1, Main.Simulations.Count)
 
-        ' Selecting another node stores nothing from the deleted one; a new simulation takes an
-        ' ID no other holds, and its run goes into its own folder.
-        W.TreeView1.SelectedNode = Node(0)
+        ' The deleted node's parent is selected, which stores nothing from the deleted node: a
+        ' simulation inserted straight away goes under the project with an ID no other holds, and
+        ' its run into its own folder.
+        InsertSimulation(Nothing)
         Assert.Equal("second", CType(Main.Simulations(1), Simulation).Description)
-        InsertSimulation(Node(0))
+        Assert.Equal("Simulation_3", Node(0, 0).Text)
         Assert.NotEqual(Node(0, 0).SimulationID, Node(0, 1).SimulationID)
         InsertRun(Node(0, 0))
         Assert.True(File.Exists(Path.Combine(Folder, "Simulation_3", "data", "Model_1.dat")))
+        ' A run inserted straight after deleting a child run continues the deleted run's father.
+        InsertRun(Node(0, 0, 0))
+        W.TreeView1.SelectedNode = Node(0, 0, 0, 0)
+        UI.Answer(UI.OnForm(Of RemoveItems)(Sub(D) D.btnOK.PerformClick()))
+        W.mnuDelete.PerformClick()
+        InsertRun(Nothing)
+        Assert.Equal(1, RunOf(Node(0, 0, 0, 0)).PrevID)
     End Sub
 
     <Fact>

@@ -68,23 +68,35 @@ Public Class LanvaNiaToolTests
         Hydro.Close()
 
         ' Each dialog opens again in the same session with what it wrote: two surface properties
-        ' (the first time it says that its file does not exist yet), and the hydrodynamic file's
-        ' input tab enabled as its box is ticked.
+        ' (the first time it says that its file does not exist yet), one with HDF output and a 2-D
+        ' default, which OK without a change writes back as they were; and the hydrodynamic
+        ' file's input tab enabled as its box is ticked.
         Dim AddProperty = Function(Name As String) UI.OnForm(Of Surface)(Sub(D)
                                                                                 D.ComboBox1.Text = Name
                                                                                 D.BeginInvoke(New Action(AddressOf D.ButtonAdd.PerformClick))
                                                                             End Sub)
-        UI.Answer(Function() UI.ClickMessageBox("OK"), AddProperty("CO2"), UI.OnForm(Of SurfaceProperty)(Sub(P) P.ButtonOK.PerformClick()),
+        Dim OutputAnd2D = UI.OnForm(Of SurfaceProperty)(Sub(P)
+                                                            P.RadioDim2D.Checked = True
+                                                            P.txtDefault2.Text = "4"
+                                                            P.chkHDF.Checked = True
+                                                            P.txtFirstInstant.Text = "0"
+                                                            P.txtDTInstant.Text = "600"
+                                                            P.ButtonOK.PerformClick()
+                                                        End Sub)
+        UI.Answer(Function() UI.ClickMessageBox("OK"), AddProperty("CO2"), OutputAnd2D,
                   AddProperty("O2"), UI.OnForm(Of SurfaceProperty)(Sub(P) P.ButtonOK.PerformClick()),
                   UI.OnForm(Of Surface)(Sub(D) D.ButtonOK.PerformClick()))
         DoubleClickItem("Surface")
+        Dim SurfaceFile As String = Path.Combine(Data, "Surface_1.dat"), Written As String = File.ReadAllText(SurfaceFile)
+        Assert.Contains("OUTPUT_TIME : 0 600", Written)
         Dim Listed As String() = Nothing
         UI.Answer(UI.OnForm(Of Surface)(Sub(D)
                                               Listed = D.ListBox1.Items.Cast(Of String).ToArray()
-                                              D.ButtonCancel.PerformClick()
+                                              D.ButtonOK.PerformClick()
                                           End Sub))
         DoubleClickItem("Surface")
         Assert.Equal(New String() {"CO2", "O2"}, Listed)
+        Assert.Equal(Written, File.ReadAllText(SurfaceFile))
         UI.Answer(UI.OnForm(Of HydrodynamicFile)(Sub(D)
                                                        D.chkInput.Checked = True
                                                        D.ButtonOK.PerformClick()

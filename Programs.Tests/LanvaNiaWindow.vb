@@ -32,8 +32,9 @@ Public MustInherit Class LanvaNiaWindow
         W.mnuNew.PerformClick()
     End Sub
 
+    ''' <summary>Inserts under Parent, or under the node selected when Parent is Nothing.</summary>
     Protected Sub InsertSimulation(ByVal Parent As myTreeNode, Optional ByVal Setup As Action(Of Simulation) = Nothing)
-        W.TreeView1.SelectedNode = Parent
+        If Parent IsNot Nothing Then W.TreeView1.SelectedNode = Parent
         UI.Answer(UI.OnForm(Of Simulation)(Sub(S)
                                                  If Setup IsNot Nothing Then Setup(S)
                                                  S.ButtonOK.PerformClick()
@@ -42,7 +43,7 @@ Public MustInherit Class LanvaNiaWindow
     End Sub
 
     Protected Sub InsertRun(ByVal Parent As myTreeNode)
-        W.TreeView1.SelectedNode = Parent
+        If Parent IsNot Nothing Then W.TreeView1.SelectedNode = Parent
         UI.Answer(UI.OnForm(Of Run)(Sub(R) R.ButtonOK.PerformClick()))
         W.mnuInsertRun.PerformClick()
     End Sub

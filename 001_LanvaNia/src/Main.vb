@@ -1351,6 +1351,9 @@ Public Class Main
     Private Sub mnuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDelete.Click
         'Delete Simulation or run
         Dim DlgOptions As RemoveItems = New RemoveItems
+        ' Once the node is removed its parent is selected (Mono's tree may select none, or another
+        ' node), so that AfterSelect sets CurrentTreeNode, the comment box and the menus again.
+        Dim ParentNode As TreeNode = CurrentTreeNode.Parent
 
         Select Case CurrentTreeNode.TreeType
             Case TreeNodeType.Simulation
@@ -1364,6 +1367,7 @@ Public Class Main
                     RemoveChildRuns(CurrentTreeNode, False, DlgOptions.chkDeleteFiles.Checked)
                 End If
         End Select
+        If DlgOptions.DialogResult = DialogResult.OK Then TreeView1.SelectedNode = ParentNode
         ProjectFileUpToDate = False
     End Sub 'Delete
 

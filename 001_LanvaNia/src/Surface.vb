@@ -294,7 +294,7 @@ Public Class Surface
                         .RadioDim2D.Checked = True
                         DataFileIn.GetDataStr("DEFAULTVALUE", aux, 2, 0)
                         .txtDefault1.Text = aux.Substring(0, aux.IndexOf(" "))
-                        .txtDefault2.Text = aux.Substring(aux.IndexOf(" "))
+                        .txtDefault2.Text = Trim(aux.Substring(aux.IndexOf(" ")))
                     End If
                     'need for random component
                     DataFileIn.GetDataStr("RANDOM_COMPONENT", aux, 2, FromFile)
@@ -351,7 +351,7 @@ Public Class Surface
                     If FromFile = 1 Then
                         .chkHDF.Checked = True
                         .txtFirstInstant.Text = aux.Substring(0, aux.IndexOf(" "))
-                        .txtDTInstant.Text = aux.Substring(aux.IndexOf(" "))
+                        .txtDTInstant.Text = Trim(aux.Substring(aux.IndexOf(" ")))
                     Else
                         .chkHDF.Checked = False
                     End If
