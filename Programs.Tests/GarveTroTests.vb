@@ -80,11 +80,11 @@ Public Class GarveTroTests
 
         Dim Back As New ReadMohidTimeSerie(Target)
         Assert.Equal(New String() {"hours", "level"}, Back.PropName)
-        Assert.Equal(2, CInt(Back.Size))
-        Assert.Equal(New Date(2005, 1, 1, 12, 0, 0), Back.DateTime(1))
+        ' Every record of the window, the first one (06:00) too, with its own time.
+        Assert.Equal(3, CInt(Back.Size))
+        Assert.Equal(New Date(2005, 1, 1, 6, 0, 0), Back.DateTime(1))
         Assert.Equal(New Date(2005, 1, 1, 18, 0, 0), Back.EndDate)
-        Assert.Equal(2.0!, Back.ModelData(1, 1))
-        Assert.Equal(0.5!, Back.ModelData(2, 1))
+        Assert.Equal(New Single() {2.5!, 2.0!, 0.5!}, {Back.ModelData(1, 1), Back.ModelData(2, 1), Back.ModelData(3, 1)})
         TS.Close()
     End Sub
 

@@ -123,11 +123,13 @@ Partial Public Class TimeSerie
             Exit Sub
         End If
 
-        ' Indexes run from 0 to Size inclusive. LowerBound becomes the first record at or after
-        ' the new initial date, or keeps its earlier value if none is found.
+        ' Indexes run from 0 to Size inclusive. LowerBound becomes the record before the first
+        ' one at or after the new initial date (at least 0), so that the records after it, which
+        ' are written and drawn, start with the window's first record. It keeps its earlier value
+        ' if none is found.
         For Count = 0 To OriginalTimeSerieSize
             If DateTime(CInt(Count)) >= NewInitialDate.Value Then
-                LowerBound = Count
+                LowerBound = Math.Max(Count - 1, 0)
                 Success = True
                 Exit For
             End If

@@ -232,7 +232,8 @@ namespace AxOWC10
             if (xAxis.HasTitle) g.DrawString(xAxis.Title.Caption, font, Brushes.Black, plot.Left + plot.Width / 2 - 40, plot.Bottom + 20);
             if (yAxis.HasTitle) g.DrawString(yAxis.Title.Caption, font, Brushes.Black, area.Left + 2, area.Top + 2);
             var clip = g.Clip;
-            g.SetClip(plot);
+            // Markers reach 2 pixels past their point: those on the plot's edge are drawn whole.
+            g.SetClip(Rectangle.Inflate(plot, 3, 3));
             for (int s = 0; s < chart.SeriesCollection.Count; s++)
             {
                 var colour = Colours[s % Colours.Length];
