@@ -43,6 +43,9 @@ Public Class ZensaTorTests
         Assert.Equal("0.80000", Analyser.LblR2All.Text)
         Assert.Equal("0.60000", Analyser.LblMEAll.Text)
         Assert.Equal(4, Analyser.AxChartAll.Charts(0).SeriesCollection(0).Points().Count())
+        ' The period's last day and month are averaged too.
+        Assert.Equal(New Drawing.PointF(2.5, 8 / 3.0F), Analyser.AxChartDay.Charts(0).SeriesCollection(0).Points().Single())
+        Assert.Single(Analyser.AxChartMonth.Charts(0).SeriesCollection(0).Points())
 
         Analyser.btnTSAllValues.PerformClick()
         Dim Graph As TimeSerieGraph = UI.OpenForm(Of TimeSerieGraph)()
@@ -82,6 +85,11 @@ Public Class ZensaTorTests
         UI.Answer(Function() UI.ClickMessageBox("Yes"))
         Analyser.btnResetDates.PerformClick()
         Assert.Equal(New Date(2006, 3, 1, 0, 0, 0), Analyser.StartDate.Value)
+
+        ' An end date after both files' last records samples up to the observed file's last one.
+        Analyser.EndDate.Value = New Date(2006, 3, 1, 6, 0, 0)
+        Analyser.btnProcess.PerformClick()
+        Assert.Equal(4, Analyser.AxChartAll.Charts(0).SeriesCollection(0).Points().Count())
         Analyser.Close()
     End Sub
 

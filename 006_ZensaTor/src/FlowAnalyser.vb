@@ -111,11 +111,11 @@ Public Class FlowAnalyser
             Index += 1
         End While
         Dim StartIndex As Integer = Index
-        While EndDate.Value > ModTS.DateTime(Index) 'Find the Index for the end date
+        While Index < ModTS.Size AndAlso EndDate.Value > ModTS.DateTime(Index) 'Find the Index for the end date
             Index += 1
         End While
         ' EndIndex is the first instant at or after EndDate, so the last sample may lie after
-        ' EndDate.
+        ' EndDate, or the last record when EndDate lies after the series.
         Dim EndIndex As Integer = Index
         '--------------------------------------------------------------------------------
 
@@ -139,7 +139,9 @@ Public Class FlowAnalyser
             If ActualDay.Day = ActualDate.Day Then
                 ObservedSumDay += ValueObserved
                 ObservedCounterDay += 1
-            Else
+            End If
+            ' The last sample also closes its day, so the final day is written too.
+            If ActualDay.Day <> ActualDate.Day Or Index = EndIndex Then
 
                 Dim SelectedDate As Date = New Date(ActualDay.Year, ActualDay.Month, ActualDay.Day, 0, 0, 0)
                 Dim Period As TimeSpan = New TimeSpan(1, 0, 0, 0, 0)
@@ -160,7 +162,7 @@ Public Class FlowAnalyser
                     'Search for first val in the model TS that has the same day
                     Dim IndexTime As Integer = 1
                     ' The search restarts from the first record for every bucket.
-                    While SelectedDate > ObsTS.DateTime(IndexTime)
+                    While IndexTime <= ObsTS.Size AndAlso SelectedDate > ObsTS.DateTime(IndexTime)
                         IndexTime += 1
                     End While
 
@@ -169,7 +171,7 @@ Public Class FlowAnalyser
                     ' The observed counter is reused to count model instants. If no model instant
                     ' falls in the window, the Double division 0/0 stores NaN in YDay.
                     ObservedCounterDay = 0
-                    While SelectedDateFinish > ObsTS.DateTime(IndexTime)
+                    While IndexTime <= ObsTS.Size AndAlso SelectedDateFinish > ObsTS.DateTime(IndexTime)
                         Dim ActualModelDate As Date = ObsTS.DateTime(IndexTime)
                         ObsTS.GetTimeSeriesValue(ActualModelDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
                         ValueModel = InterpolateValueInTime(ActualModelDate, DateModel1, Value1, DateModel2, Value2)
@@ -193,7 +195,8 @@ Public Class FlowAnalyser
                 ObservedSumMonth += ValueObserved
                 ObservedCounterMonth += 1
 
-            Else
+            End If
+            If ActualMonth.Month <> ActualDate.Month Or Index = EndIndex Then
 
                 Dim SelectedDate As Date = New Date(ActualMonth.Year, ActualMonth.Month, 1, 0, 0, 0)
                 Dim SelectedDateFinish As Date
@@ -211,14 +214,14 @@ Public Class FlowAnalyser
                     XMonth.Add(New ValuePair(SelectedDate, ObservedSumMonth / ObservedCounterMonth))
                     Dim IndexTime As Integer = 1
                     'Seach for first val in the model TS that has the same month
-                    While SelectedDate > ObsTS.DateTime(IndexTime)
+                    While IndexTime <= ObsTS.Size AndAlso SelectedDate > ObsTS.DateTime(IndexTime)
                         IndexTime += 1
                     End While
 
                     'Modeled
                     ModelMonthlyValue = 0
                     ObservedCounterMonth = 0
-                    While SelectedDateFinish > ObsTS.DateTime(IndexTime)
+                    While IndexTime <= ObsTS.Size AndAlso SelectedDateFinish > ObsTS.DateTime(IndexTime)
                         Dim ActualModelDate As Date = ObsTS.DateTime(IndexTime)
                         ObsTS.GetTimeSeriesValue(ActualModelDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
                         ValueModel = InterpolateValueInTime(ActualModelDate, DateModel1, Value1, DateModel2, Value2)
