@@ -141,11 +141,14 @@ Public Class LanvaNiaTests
         W.ListView1.Items(0).Selected = True
         W.mnuCopy.PerformClick()
         W.TreeView1.SelectedNode = Node(0, 0, 1)
+        W.mnuSave.PerformClick()
         UI.Answer(Function() UI.ClickMessageBox("Yes"))
         W.mnuPaste.PerformClick()
         Dim Run2 As Run = RunOf(Node(0, 0, 1))
         Run2.ReadDataFile()
         Assert.Equal("30", Run2.txtDT.Text)
+        ' The pasted module flags are a change to save.
+        Assert.False(UI.GetField(Of Boolean)(W, "ProjectFileUpToDate"))
 
         ' Postprocessor mode lists the results of the run.
         Dim Res As String = Path.Combine(Folder, "Simulation_1", "res")
@@ -157,6 +160,33 @@ Public Class LanvaNiaTests
         Assert.Equal("Simulation_1\res\Run2\flow.srh", W.ListView1.Items(1).SubItems(1).Text)
         W.mnuPreProc.PerformClick()
         Assert.Equal("Model", W.ListView1.Items(0).Text)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyAndOldFormatProjectFiles()
+        ' An empty project file opens, after its backup copy is made.
+        Dim Empty As String = Path.Combine(Folder, "Empty.moh")
+        File.WriteAllText(Empty, "")
+        UI.Answer(UI.PickFile(W.OpenFileDialog1, Empty))
+        W.mnuOpen.PerformClick()
+        Assert.True(File.Exists(Path.Combine(Folder, "Empty.bak")))
+        W.mnuClose.PerformClick()
+
+        ' An old-format project whose save in the new format is cancelled is closed again: none
+        ' of it stays, and its file is not held.
+        Dim Old As String = Path.Combine(Folder, "Old.moh")
+        File.WriteAllLines(Old, {"PROJECT_VERSION : 1", "PROJECT_NAME : Old", "<BeginSimulation>", "SIMULATION_NAME : Sim", "SIMULATION_ID : 1", "<EndSimulation>"})
+        UI.Answer(UI.PickFile(W.OpenFileDialog1, Old), Function() UI.ClickMessageBox("OK"),
+                  Function()
+                      Dim Form As Form = UI.GetField(Of Form)(W.SaveFileDialog1, "form")
+                      If Form Is Nothing OrElse Not Form.Visible Then Return False
+                      UI.GetField(Of Button)(W.SaveFileDialog1, "cancelButton").PerformClick()
+                      Return True
+                  End Function)
+        W.mnuOpen.PerformClick()
+        Assert.Equal(0, Main.Simulations.Count)
+        Assert.Equal(0, W.TreeView1.Nodes.Count)
+        File.Open(Old, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
     End Sub
 
 End Class

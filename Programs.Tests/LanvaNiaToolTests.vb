@@ -54,6 +54,8 @@ Public Class LanvaNiaToolTests
         DoubleClickItem("Consolidation")
         UI.Answer(UI.OnForm(Of Hydrodynamic)(Sub(D)
                                                    D.txtUpStream_CenterDif.Text = "0.25"
+                                                   D.txtBoxFluxFile.Text = "boxes.dat"
+                                                   D.chkBoxFluxes.Checked = False
                                                    D.ButtonOK.PerformClick()
                                                End Sub))
         DoubleClickItem("Hydrodynamic")
@@ -65,12 +67,15 @@ Public Class LanvaNiaToolTests
         Dim Hydro As New Hydrodynamic(Path.Combine(Data, "Hydrodynamic_1.dat"))
         Hydro.Show()
         Assert.Equal("0.25", Hydro.txtUpStream_CenterDif.Text)
+        ' Box fluxes left unticked stay off, whatever the path box holds.
+        Assert.False(Hydro.chkBoxFluxes.Checked)
         Hydro.Close()
 
         ' Each dialog opens again in the same session with what it wrote: two surface properties
         ' (the first time it says that its file does not exist yet), one with HDF output and a 2-D
-        ' default, which OK without a change writes back as they were; and the hydrodynamic
-        ' file's input tab enabled as its box is ticked.
+        ' default, the other read from an EU file with a 2-D default of one value, which OK
+        ' without a change writes back as they were; and the hydrodynamic file's input tab
+        ' enabled as its box is ticked.
         Dim AddProperty = Function(Name As String) UI.OnForm(Of Surface)(Sub(D)
                                                                                 D.ComboBox1.Text = Name
                                                                                 D.BeginInvoke(New Action(AddressOf D.ButtonAdd.PerformClick))
@@ -84,11 +89,23 @@ Public Class LanvaNiaToolTests
                                                             P.ButtonOK.PerformClick()
                                                         End Sub)
         UI.Answer(Function() UI.ClickMessageBox("OK"), AddProperty("CO2"), OutputAnd2D,
-                  AddProperty("O2"), UI.OnForm(Of SurfaceProperty)(Sub(P) P.ButtonOK.PerformClick()),
+                  AddProperty("O2"), UI.OnForm(Of SurfaceProperty)(Sub(P)
+                                                                       P.RadioTimeVariable.Checked = True
+                                                                       P.RadioSourceFile.Checked = True
+                                                                       P.RadioFileEU.Checked = True
+                                                                       P.RadioDim2D.Checked = True
+                                                                       P.txtDefault2.Text = ""
+                                                                       P.ButtonOK.PerformClick()
+                                                                   End Sub),
                   UI.OnForm(Of Surface)(Sub(D) D.ButtonOK.PerformClick()))
         DoubleClickItem("Surface")
         Dim SurfaceFile As String = Path.Combine(Data, "Surface_1.dat"), Written As String = File.ReadAllText(SurfaceFile)
         Assert.Contains("OUTPUT_TIME : 0 600", Written)
+        Assert.Contains("FILE_FORMAT : EU_CENTER", Written)
+        Dim Reread As New Surface(SurfaceFile)
+        Reread.Show()
+        Assert.Equal(2, Reread.ListBox1.Items.Count)
+        Reread.Close()
         Dim Listed As String() = Nothing
         UI.Answer(UI.OnForm(Of Surface)(Sub(D)
                                               Listed = D.ListBox1.Items.Cast(Of String).ToArray()

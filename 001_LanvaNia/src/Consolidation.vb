@@ -76,8 +76,8 @@ Public Class Consolidation
             .GetDataStr("OUTPUT_TIME", Both, 1, Flag)
             If Flag = 1 Then
                 chkHDF.Checked = True
-                OutputOptions.txtHDFFirst.Text = Both.Substring(0, Both.IndexOf(" "))
-                OutputOptions.txtHDFDT.Text = Trim(Both.Substring(Both.IndexOf(" ")))
+                OutputOptions.txtHDFFirst.Text = Both.Substring(0, (Both & " ").IndexOf(" "))
+                OutputOptions.txtHDFDT.Text = Trim(Both.Substring((Both & " ").IndexOf(" ")))
             End If
         End With
     End Sub

@@ -181,13 +181,12 @@ Partial Public Class Hydrodynamic
             ' OUTPUT_TIME is the only key read with a line count. NumLines = 1 means the key was
             ' found, and it turns on HDF output. The value is split at its first space: "0 3600"
             ' gives the first time "0" and the interval "3600", and Trim drops any extra spaces. A
-            ' value with no space makes IndexOf return -1, so Substring throws; the Load handler
-            ' catches it, and every key after this one keeps its designer default.
+            ' value with no space gives the first time alone and an empty interval.
             .GetDataStr("OUTPUT_TIME", ReadString, , NumLines)
             If NumLines = 1 Then
                 Me.chkHDF.Checked = True
-                Me.OutputOptions.txtHDFFirst.Text = ReadString.Substring(0, ReadString.IndexOf(" "))
-                Me.OutputOptions.txtHDFDT.Text = Trim(ReadString.Substring(ReadString.IndexOf(" ")))
+                Me.OutputOptions.txtHDFFirst.Text = ReadString.Substring(0, (ReadString & " ").IndexOf(" "))
+                Me.OutputOptions.txtHDFDT.Text = Trim(ReadString.Substring((ReadString & " ").IndexOf(" ")))
             End If
 
             If Me.ComboBarotropicRadiation.Text = "3" Then
@@ -314,9 +313,8 @@ Partial Public Class Hydrodynamic
             If Me.chkStatistics.Checked Then
                 .WriteDataLine("STATISTICS_FILE", Me.txtStatisticFile.Text)
             End If
-            ' Box keys are written whenever the path text is non-empty, whatever chkBoxFluxes
-            ' shows.
-            If Me.txtBoxFluxFile.Text <> "" Then
+            ' Box keys are written only when chkBoxFluxes is ticked and the path is non-empty.
+            If Me.chkBoxFluxes.Checked And Me.txtBoxFluxFile.Text <> "" Then
                 .WriteDataLine("BOXFLUXES", Me.txtBoxFluxFile.Text)
                 .WriteDataLine("BOX_TIME_SERIE", Me.chkBoxTimeSeries.Checked)
             End If

@@ -1047,14 +1047,14 @@ Partial Public Class Hydrodynamic
         'OpenFileDialog1
         '
         Me.OpenFileDialog1.DefaultExt = "dat"
-        Me.OpenFileDialog1.InitialDirectory = "*.dat|Statistic Files|*.*|All Files"
+        Me.OpenFileDialog1.Filter = "Statistic Files|*.dat|All Files|*.*"
         Me.OpenFileDialog1.RestoreDirectory = True
         Me.OpenFileDialog1.Title = "Choose Statics File..."
         '
         'OpenFileDialog2
         '
         Me.OpenFileDialog2.DefaultExt = "dat"
-        Me.OpenFileDialog2.InitialDirectory = "*.dat|Boxes Files|*.*|All Files"
+        Me.OpenFileDialog2.Filter = "Boxes Files|*.dat|All Files|*.*"
         Me.OpenFileDialog2.RestoreDirectory = True
         Me.OpenFileDialog2.Title = "Choose Boxes File..."
         '
@@ -1125,14 +1125,14 @@ Partial Public Class Hydrodynamic
         'OpenFileDeadZone
         '
         Me.OpenFileDeadZone.DefaultExt = "dat"
-        Me.OpenFileDeadZone.InitialDirectory = "*.dat|Deadzone Files|*.*|All Files"
+        Me.OpenFileDeadZone.Filter = "Deadzone Files|*.dat|All Files|*.*"
         Me.OpenFileDeadZone.RestoreDirectory = True
         Me.OpenFileDeadZone.Title = "Choose Dead Zone File..."
         '
         'OpenFileTLAG
         '
         Me.OpenFileTLAG.DefaultExt = "dat"
-        Me.OpenFileTLAG.InitialDirectory = "*.dat|TLAG Files|*.*|All Files"
+        Me.OpenFileTLAG.Filter = "TLAG Files|*.dat|All Files|*.*"
         Me.OpenFileTLAG.RestoreDirectory = True
         Me.OpenFileTLAG.Title = "Choose TLAG File..."
         '

@@ -108,6 +108,7 @@ Public Class MPIOptions
 
                         End If
                     Next
+                    dirDomains2.Dispose()
                 End If
             Next
         Catch ee As ExternalException
@@ -119,6 +120,7 @@ Public Class MPIOptions
         Catch ex As Exception
             MsgBox("Error While Reading Directories")
         End Try
+        WinNT.Dispose()
 
         ' This runs after any caught error too, so the label always ends on "Finished scanning.".
         ComputersList.Refresh()
@@ -162,9 +164,11 @@ Public Class MPIOptions
             lblScanning.Text = "Ping " + RemoteComputer
             lblScanning.Refresh()
 
-            ' Shell waits at most 100 ms and returns 0 only if ping exits within that time. Any
-            ' nonzero result skips the computer. Style 0 keeps the console window hidden.
-            If (Shell("ping """ + RemoteComputer + """ -w 100 -n 1", 0, True, 100) <> 0) Then
+            ' One ping that waits at most 100 ms for the answer. A nonzero exit code (no answer)
+            ' skips the computer. The console window is hidden.
+            Dim Ping As Process = Process.Start(New ProcessStartInfo("ping", """" + RemoteComputer + """ -w 100 -n 1") With {.WindowStyle = ProcessWindowStyle.Hidden})
+            Ping.WaitForExit()
+            If (Ping.ExitCode <> 0) Then
                 GoTo OutOfFn
             End If
             lblScanning.Text = "Successfull Ping to " + RemoteComputer
@@ -197,6 +201,7 @@ Public Class MPIOptions
 
             Dim enumOptions As New System.Management.EnumerationOptions()
             Dim timeoutVariable As TimeSpan = TimeSpan.FromMilliseconds(100)
+            enumOptions.Timeout = timeoutVariable
             ' Connect to the remote computer by using
             ' The specified scope (namespace), query, and credentials.
             Dim searcher As New ManagementObjectSearcher(scope, objectQuery, enumOptions)
@@ -213,6 +218,7 @@ Public Class MPIOptions
                     MPIOnRemoteMachine_Temp = True
                 End If
             Next
+            searcher.Dispose()
 
 
         Catch ee As ExternalException

@@ -655,7 +655,7 @@ Partial Public Class Main
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.DefaultExt = "*.moh"
+        Me.OpenFileDialog1.DefaultExt = "moh"
         Me.OpenFileDialog1.Filter = "Mohid File|*.moh|Old Mohid Files|*.m2k|All Files|*.*"
         Me.OpenFileDialog1.Title = "Select Project File"
         '
@@ -705,7 +705,7 @@ Partial Public Class Main
         '
         'HelpProvider
         '
-        Me.HelpProvider.HelpNamespace = "C:\Program Files\Microsoft Visual Studio .NET\Common7\IDE\MohidHelp.chm"
+        Me.HelpProvider.HelpNamespace = System.IO.Path.Combine(Application.StartupPath, "MohidHelp.chm")
         '
         'TextBoxMenu
         '

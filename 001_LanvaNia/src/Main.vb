@@ -156,9 +156,7 @@ Public Class Main
                 ' is shown and the load stops there.
                 Dim fStream As FileStream = New FileStream(lProject.ProjectFile, FileMode.OpenOrCreate, _
                                                            FileAccess.ReadWrite, 0)
-                If fStream.Length <> 0 Then
-                    fStream.Close()
-                End If
+                fStream.Close()
             Catch ex As Exception
                 FileErr = True
                 MsgBox(ex.Message)
@@ -166,7 +164,7 @@ Public Class Main
             ' The .bak copy is rewritten on every open, before the file is locked below.
             If Not FileErr Then
                 'Create Back File
-                File.Copy(lProject.ProjectFile, lProject.ProjectFile.Replace(".moh", ".bak"), True)
+                File.Copy(lProject.ProjectFile, Path.ChangeExtension(lProject.ProjectFile, ".bak"), True)
                 ' Order matters here: the stream opened next holds the project file with no
                 ' sharing until it is closed, so anything else that touches the file has to come
                 ' before it.
@@ -196,8 +194,9 @@ Public Class Main
                     'Import Old Project
                     ImportOldProject(DataF)
                     MsgBox("You have to save the project file in a new file format", vbInformation + vbOKOnly, "Information")
-                    ' Cancelling the save dialog returns with Success False.
-                    If SaveFileDialog1.ShowDialog() <> DialogResult.OK OrElse SaveFileDialog1.FileName = "" Then Exit Sub
+                    ' Cancelling the save dialog closes what was imported and returns with Success
+                    ' False.
+                    If SaveFileDialog1.ShowDialog() <> DialogResult.OK OrElse SaveFileDialog1.FileName = "" Then mnuClose_Click(Nothing, Nothing) : Exit Sub
                     ' Only the file name changes. ProjectDir stays the folder of the old file, and
                     ' all module paths remain relative to it.
                     lProject.ProjectFile = SaveFileDialog1.FileName
@@ -283,10 +282,11 @@ Public Class Main
         ' Pull the text of the selected node into its item first, or the last edit in the comments
         ' box would be missing from the file.
         GetDescription()
+        ' FS holds the file with no sharing (the old one when saved under a new name), so it has
+        ' to be closed first or the delete fails.
+        If Not IsNothing(FS) Then FS.Close()
         'Delete Current
         If File.Exists(lProject.ProjectFile) Then
-            ' FS holds the file with no sharing, so it has to be closed first or the delete fails.
-            If Not IsNothing(FS) Then FS.Close()
             File.Delete(lProject.ProjectFile)
         End If
         Dim DataF As OutData = New OutData(lProject.ProjectFile)
@@ -945,6 +945,7 @@ Public Class Main
             Module1.InUse = TempInUse(i)
             i += 1
         Next
+        ProjectFileUpToDate = False
 
         Dim tmp1 As String, tmp2 As String
         For i = 0 To FilesToCopy.Length - 1

@@ -78,6 +78,8 @@ Public Class Surface
                 AProperty.ShowDialog(Me)
             End If
         Next AProperty
+        ' The name may have changed in the dialog.
+        Update_ListBox()
     End Sub
 
     ''' <summary>
@@ -123,6 +125,7 @@ Public Class Surface
         For index = 1 To SurfaceProperties.Count
             ' Removing index 1 Count times empties the collection. The upper bound is read once,
             ' when the loop starts, so the shrinking count does not end it early.
+            CType(SurfaceProperties(1), SurfaceProperty).Dispose()
             SurfaceProperties.Remove(1)
         Next
         Update_ListBox()
@@ -198,7 +201,7 @@ Public Class Surface
                                 DataFileOUT.WriteDataLine("DATA_COLUMN_Y", .txtDataColumn2.Text)
                             End If
                         Else
-                            DataFileOUT.WriteDataLine("EU_CENTER", "ASCII_COL")
+                            DataFileOUT.WriteDataLine("FILE_FORMAT", "EU_CENTER")
 
                         End If
                     End If
@@ -293,8 +296,8 @@ Public Class Surface
                     Else
                         .RadioDim2D.Checked = True
                         DataFileIn.GetDataStr("DEFAULTVALUE", aux, 2, 0)
-                        .txtDefault1.Text = aux.Substring(0, aux.IndexOf(" "))
-                        .txtDefault2.Text = Trim(aux.Substring(aux.IndexOf(" ")))
+                        .txtDefault1.Text = aux.Substring(0, (aux & " ").IndexOf(" "))
+                        .txtDefault2.Text = Trim(aux.Substring((aux & " ").IndexOf(" ")))
                     End If
                     'need for random component
                     DataFileIn.GetDataStr("RANDOM_COMPONENT", aux, 2, FromFile)
@@ -350,8 +353,8 @@ Public Class Surface
                     DataFileIn.GetDataStr("OUTPUT_TIME", aux, 2, FromFile)
                     If FromFile = 1 Then
                         .chkHDF.Checked = True
-                        .txtFirstInstant.Text = aux.Substring(0, aux.IndexOf(" "))
-                        .txtDTInstant.Text = Trim(aux.Substring(aux.IndexOf(" ")))
+                        .txtFirstInstant.Text = aux.Substring(0, (aux & " ").IndexOf(" "))
+                        .txtDTInstant.Text = Trim(aux.Substring((aux & " ").IndexOf(" ")))
                     Else
                         .chkHDF.Checked = False
                     End If
