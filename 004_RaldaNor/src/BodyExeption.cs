@@ -11,7 +11,7 @@ namespace RaldaNor
 	{ 
 		public string ExceptionMessage;
 
-		public BodyExeption(string str) 
+		public BodyExeption(string str) : base(str)
 		{ 
 			ExceptionMessage = str;
 		}

@@ -263,6 +263,8 @@ namespace RaldaNor
 				}
 
 				
+				// A station that was not written (a duplicate left out) has no parameters to store.
+				if (dtStation.Rows.Count == 0) continue;
 				station=(int)dtStation.Rows[0]["MYID"];
 
 				dt=new DataTable();
@@ -359,7 +361,7 @@ namespace RaldaNor
 					command = command + "VALUES (" + (int)dr[0];
 					command = command + ",'" 
 						+ myDate.Year +"-"+ myDate.Month +"-"+ myDate.Day +" "+ myDate.Hour +":"+ myDate.Minute +"'"
-						+ "," + (double)dr[2] + ",'" + ((string)dr[3]).Replace("'", "''") + "')";
+						+ "," + ((double)dr[2]).ToString(System.Globalization.CultureInfo.InvariantCulture) + ",'" + ((string)dr[3]).Replace("'", "''") + "')";
 
 					
 					commands.Add(command);
@@ -456,7 +458,9 @@ namespace RaldaNor
 				AddParamsOle(this.DataAdapterOle.InsertCommand,cols);
 				this.DataAdapterOle.UpdateCommand=this.cnOle.CreateCommand();
 				this.DataAdapterOle.UpdateCommand.CommandText=update;
-				AddParamsOle(this.DataAdapterOle.UpdateCommand,cols);
+				// Jet binds parameters by position: the SET columns first, then the keys of the WHERE.
+				AddParamsOle(this.DataAdapterOle.UpdateCommand,Array.FindAll(cols, c => Array.IndexOf(keys, c) < 0));
+				AddParamsOle(this.DataAdapterOle.UpdateCommand,Array.FindAll(keys, k => Array.IndexOf(cols, k) >= 0));
 
 
 				foreach(string key in keys)
@@ -576,27 +580,32 @@ namespace RaldaNor
 			NpgsqlCommand cmd;
 			OleDbCommand cmdOle;
 		
-			foreach (string command in commands)
+			try
+			{
+				foreach (string command in commands)
+				{
+					if (local)
+					{
+						cmdOle = new OleDbCommand(command, cnOle);
+						cmdOle.ExecuteNonQuery();
+						continue;
+					}
+					cmd=new  NpgsqlCommand();
+					cmd.CommandText = command;
+					cmd.Connection = cn;
+					cmd.ExecuteNonQuery();			
+				}
+			}
+			finally
 			{
 				if (local)
 				{
-					cmdOle = new OleDbCommand(command, cnOle);
-					cmdOle.ExecuteNonQuery();
-					continue;
+					cnOle.Close();
 				}
-				cmd=new  NpgsqlCommand();
-				cmd.CommandText = command;
-				cmd.Connection = cn;
-				cmd.ExecuteNonQuery();			
-			}
-			
-			if (local)
-			{
-				cnOle.Close();
-			}
-			else
-			{
-				cn.Close();
+				else
+				{
+					cn.Close();
+				}
 			}
 		}
 
@@ -614,27 +623,32 @@ namespace RaldaNor
 				cn.Open();
 			}
 
-			foreach(string sql in sqls)
+			try
+			{
+				foreach(string sql in sqls)
+				{
+					if (local)
+					{
+						this.DataAdapterOle = new OleDbDataAdapter(sql,this.cnOle);
+						this.DataAdapterOle.Fill(ds,GetTableName(sql));
+					}
+					else
+					{				
+						this.DataAdapter = new NpgsqlDataAdapter(sql,this.cn);	
+						this.DataAdapter.Fill(ds,GetTableName(sql));
+					}
+				}
+			}
+			finally
 			{
 				if (local)
 				{
-					this.DataAdapterOle = new OleDbDataAdapter(sql,this.cnOle);
-					this.DataAdapterOle.Fill(ds,GetTableName(sql));
+					cnOle.Close();
 				}
 				else
-				{				
-					this.DataAdapter = new NpgsqlDataAdapter(sql,this.cn);	
-					this.DataAdapter.Fill(ds,GetTableName(sql));
+				{
+					cn.Close();
 				}
-			}
-
-			if (local)
-			{
-				cnOle.Close();
-			}
-			else
-			{
-				cn.Close();
 			}
 
 			return ds;
@@ -656,18 +670,30 @@ namespace RaldaNor
 			if (local)
 			{
 				cnOle.Open();
-				this.DataAdapterOle = new OleDbDataAdapter(sql,this.cnOle);	
-				this.DataAdapterOle.Fill(ds);
-				dt=ds.Tables[0];
-				cnOle.Close();
+				try
+				{
+					this.DataAdapterOle = new OleDbDataAdapter(sql,this.cnOle);	
+					this.DataAdapterOle.Fill(ds);
+					dt=ds.Tables[0];
+				}
+				finally
+				{
+					cnOle.Close();
+				}
 			}
 			else
 			{
 				cn.Open();
-				this.DataAdapter = new NpgsqlDataAdapter(sql,this.cn);	
-				this.DataAdapter.Fill(ds);
-				dt=ds.Tables[0];
-				cn.Close();
+				try
+				{
+					this.DataAdapter = new NpgsqlDataAdapter(sql,this.cn);	
+					this.DataAdapter.Fill(ds);
+					dt=ds.Tables[0];
+				}
+				finally
+				{
+					cn.Close();
+				}
 			}
 
 			return dt;

@@ -12,7 +12,7 @@ namespace RaldaNor
 
 		public string ExceptionMessage;
 
-		public GetURLTimeoutException (string str) 
+		public GetURLTimeoutException (string str) : base(str)
 		{ 
 			ExceptionMessage = str;
 		}

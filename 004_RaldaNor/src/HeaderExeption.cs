@@ -10,7 +10,7 @@ namespace RaldaNor
 	{ 
 		public string ExceptionMessage;
 
-		public HeaderExeption(string str) 
+		public HeaderExeption(string str) : base(str)
 		{ 
 			ExceptionMessage = str;
 		}

@@ -12,8 +12,8 @@ namespace RaldaNor
 	public class HttpDataGet
 	{
 		
-		private static WebClient myclient;
-		private static Stream mystream;
+		private WebClient myclient;
+		private Stream mystream;
 		public StreamReader strread;
 
 		public HttpDataGet(string url)

@@ -597,20 +597,24 @@ namespace RaldaNor
         }
         private void menuItem3_Click_1(object sender, System.EventArgs e)
         {
-            //Basic build only basins
-            this.getStations=false;
-            this.firstThread= new System.Threading.Thread(new ThreadStart(this.buildDatabase));
-            this.firstThread.Start();
+            //Basic build only basins, unless an operation is still running
+            if(this.firstThread==null || !this.firstThread.IsAlive){
+                this.getStations=false;
+                this.firstThread= new System.Threading.Thread(new ThreadStart(this.buildDatabase));
+                this.firstThread.Start();
+            }
             
         }
         private void menuItem13_Click(object sender, System.EventArgs e)
         {
-            //build stations from scrach
-            this.getStations=true;
-            // Stations are rebuilt from the server without downloading their parameters.
-            this.getParameters = false;
-            this.firstThread= new System.Threading.Thread(new ThreadStart(this.buildDatabase));
-            this.firstThread.Start();
+            //build stations from scrach, unless an operation is still running
+            if(this.firstThread==null || !this.firstThread.IsAlive){
+                this.getStations=true;
+                // Stations are rebuilt from the server without downloading their parameters.
+                this.getParameters = false;
+                this.firstThread= new System.Threading.Thread(new ThreadStart(this.buildDatabase));
+                this.firstThread.Start();
+            }
         }
 
 

@@ -56,11 +56,11 @@ namespace RaldaNor
 			buildTableHeaders();
 			DataTable MTable = mergeTables();
 			sheetBody = DataTableToXLS(MTable);
-			// The sheet name goes into the attribute without escaping; only forward and back
-			// slashes are replaced with underscores.
+			// Forward and back slashes are replaced with underscores, and the name is escaped for
+			// the attribute.
 			string sheetname = Regex.Replace(currentSheetname, "/", "_");
 			sheetname = Regex.Replace(sheetname, @"\\", "_");
-			sheetHeader = "<Worksheet ss:Name='" + sheetname + "'>\n";
+			sheetHeader = "<Worksheet ss:Name='" + System.Security.SecurityElement.Escape(sheetname) + "'>\n";
 			sheetFooter = "<WorksheetOptions xmlns='urn:schemas-microsoft-com:office:excel'>\n<Selected/>\n<Panes>\n<Pane>\n<Number>3</Number>\n<ActiveRow>2</ActiveRow>\n<ActiveCol>2</ActiveCol>\n</Pane>\n</Panes>\n<ProtectObjects>False</ProtectObjects>\n<ProtectScenarios>False</ProtectScenarios>\n<x:ViewableRange>R1:R262144</x:ViewableRange>\n<x:Selection>R1C1</x:Selection>\n</WorksheetOptions>\n<c:WorksheetOptions>   </c:WorksheetOptions>\n</Worksheet>\n";
 
 			output += sheetHeader;
@@ -76,13 +76,14 @@ namespace RaldaNor
 			string parm;
 			foreach(DataTable dt in MyTablesColection)
 			{
-				// Headers are taken in reverse, the last one over the first table. This needs at
-				// least as many headers as tables, or the index goes below zero.
+				// Headers are taken in reverse, header i over table i. This needs one header per
+				// table, or the index goes out of range.
 				parm = (string)CurrentHeaders[i];
-				aux =  aux + "<Cell ss:Index='" + indx + "'><Data ss:Type='String'>" + parm + "</Data></Cell>\n";
-				// Each header cell is placed at the first column of its table. Two tables of 3 and
-				// 2 columns put headers at columns 1 and 4.
-				indx += dt.Columns.Count;
+				aux =  aux + "<Cell ss:Index='" + indx + "'><Data ss:Type='String'>" + System.Security.SecurityElement.Escape(parm) + "</Data></Cell>\n";
+				// Each header cell is placed at the first column of its table, and the merged
+				// sheet holds the last table's columns first. Tables of 3 and then 2 columns put
+				// the second header at column 1 and the first at column 3.
+				indx += ((DataTable)MyTablesColection[i]).Columns.Count;
 				i--;
 			}
 			aux += "</Row>\n";
@@ -205,9 +206,9 @@ namespace RaldaNor
 				if(FinalTable.Columns[indx].DataType.ToString() == "System.DateTime")
 				{
 					// Only the first DateTime column triggers this, but the replace runs over the
-					// whole body, so every value ending in ":00.0000000" plus an offset is cut to
-					// ":00.000". Times whose seconds are not zero keep their offset.
-					aux2 = Regex.Replace(aux2, @":00.0000000[^<]+", ":00.000");
+					// whole body: every time of day keeps its seconds, written ".000", and loses
+					// any fraction and offset.
+					aux2 = Regex.Replace(aux2, @"(T[0-9]{2}:[0-9]{2}:[0-9]{2})(\.[0-9]+)?([+-][0-9]{2}:[0-9]{2}|Z)?<", "$1.000<");
 					break;
 				}
 			}
@@ -234,11 +235,12 @@ namespace RaldaNor
 						data = "<Data ss:Type='String'>";
 						break;
 				}
-				// Cell tags are found by plain text match on the column name, so "Data", "Row" and
-				// "Cell" columns are renamed first. Otherwise rewriting them would hit the markup
-				// this loop inserts.
-				aux2 = Regex.Replace(aux2, @"<" + MyColumn.ColumnName + ">", "<Cell ss:Index='" + indx + "'" + strstyle + ">"+ data );
-				aux2 = Regex.Replace(aux2, @"</" + MyColumn.ColumnName + ">", @"</Data></Cell>");
+				// Cell tags are found by text match on the column name as the XML writes it, so
+				// "Data", "Row" and "Cell" columns are renamed first. Otherwise rewriting them would
+				// hit the markup this loop inserts.
+				string tag = Regex.Escape(System.Xml.XmlConvert.EncodeLocalName(MyColumn.ColumnName));
+				aux2 = Regex.Replace(aux2, @"<" + tag + ">", "<Cell ss:Index='" + indx + "'" + strstyle + ">"+ data );
+				aux2 = Regex.Replace(aux2, @"</" + tag + ">", @"</Data></Cell>");
 				indx ++;
 			}
 			// The row count adds one for the header row; the column count includes the id key

@@ -1,8 +1,11 @@
 using System;
 using System.Collections;
 using System.Data;
+using System.Globalization;
 using System.IO;
 using System.Linq;
+using System.Reflection;
+using System.Threading;
 using System.Windows.Forms;
 using System.Xml.Linq;
 using RaldaNor;
@@ -58,8 +61,12 @@ public class RaldaNorTests : IClassFixture<Site>
     [Fact]
     public void FullBuildStoresStationsAndParameters()
     {
+        // Another build item chosen while the full build runs starts nothing and changes none of its options.
         Site.AnswerMessageBox("Yes");
-        Site.Menu(window, "menuItem2_Click");
+        typeof(Main).GetMethod("menuItem2_Click", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(window, new object[] { null, EventArgs.Empty });
+        var build = Site.Field<Thread>(window, "firstThread");
+        Site.Menu(window, "menuItem3_Click_1");
+        Assert.Same(build, Site.Field<Thread>(window, "firstThread"));
         Assert.Equal(5, Count("SELECT count(*) FROM estacao"));
         Assert.Equal(8, Count("SELECT count(*) FROM parametro"));
         DataRow flow = Site.Query("SELECT p.* FROM parametro p JOIN estacao e ON p.estacao = e.myid WHERE e.htmlid = 101 AND p.tipoparametro = 'Q'").Rows[0];
@@ -89,16 +96,20 @@ public class RaldaNorTests : IClassFixture<Site>
         Assert.Equal(5, Count("SELECT count(*) FROM estacao"));
         Assert.Equal(2, Count("SELECT count(*) FROM parametro p JOIN estacao e ON p.estacao = e.myid WHERE e.htmlid = 102"));
 
-        // Re-reading a selected station brings its parameters in.
-        Site.OnDialog<StationUpdate>(d =>
+        // Re-reading a selected station brings its parameters in only when they are asked for.
+        foreach (bool parameters in new[] { false, true })
         {
-            d.CBbasins.SelectedValue = 2;
-            d.CBtypes.SelectedValue = 10;
-            d.LBStations.SetSelected(0, true);
-            d.button1.PerformClick();
-        });
-        Site.Menu(window, "mnuItStation_Click");
-        Assert.Equal(2, Count("SELECT count(*) FROM parametro p JOIN estacao e ON p.estacao = e.myid WHERE e.htmlid = 201"));
+            Site.OnDialog<StationUpdate>(d =>
+            {
+                d.CBbasins.SelectedValue = 2;
+                d.CBtypes.SelectedValue = 10;
+                d.LBStations.SetSelected(0, true);
+                d.CHKParameters.Checked = parameters;
+                d.button1.PerformClick();
+            });
+            Site.Menu(window, "mnuItStation_Click");
+            Assert.Equal(parameters ? 2 : 0, Count("SELECT count(*) FROM parametro p JOIN estacao e ON p.estacao = e.myid WHERE e.htmlid = 201"));
+        }
     }
 
     [Fact]
@@ -122,12 +133,19 @@ public class RaldaNorTests : IClassFixture<Site>
         int id = (int)Site.Query("SELECT parametro FROM values LIMIT 1").Rows[0][0];
         Assert.Equal(10, Count("SELECT nvalores FROM parametro WHERE id = (SELECT parametro FROM values LIMIT 1)"));
 
-        // The public call: only values newer than the last stored one are added.
+        // The public call: only values newer than the last stored one are added, read and
+        // written the same on a machine whose numbers take a decimal comma.
         Site.Execute("DELETE FROM values WHERE data > '2024-01-07'");
-        window.UPDATEPAREMETERS(new ArrayList { id });
-        Site.Field<System.Threading.Thread>(window, "firstThread").Join();
+        CultureInfo.DefaultThreadCurrentCulture = new CultureInfo("pt-PT");
+        try
+        {
+            window.UPDATEPAREMETERS(new ArrayList { id });
+            Site.Field<Thread>(window, "firstThread").Join();
+        }
+        finally { CultureInfo.DefaultThreadCurrentCulture = null; }
         Assert.Equal(10, Count("SELECT count(*) FROM values"));
         Assert.Equal(10, Count("SELECT count(DISTINCT data) FROM values"));
+        Assert.Equal(values.Rows[9]["value"], Site.Query("SELECT value FROM values ORDER BY data DESC LIMIT 1").Rows[0][0]);
     }
 
     [Fact]
@@ -135,12 +153,17 @@ public class RaldaNorTests : IClassFixture<Site>
     {
         var table = new DataTable("Almourol");
         table.Columns.Add("Time", typeof(DateTime));
-        table.Columns.Add("Flow", typeof(double));
-        table.Rows.Add(new DateTime(2024, 1, 1, 9, 0, 0), 18.5);
-        table.Rows.Add(new DateTime(2024, 1, 2, 9, 0, 0), 19.25);
+        table.Columns.Add("Flow (m3/s)", typeof(double));
+        table.Columns.Add("Mark", typeof(string));
+        table.Rows.Add(new DateTime(2024, 1, 1, 9, 0, 0), 18.5, "=");
+        table.Rows.Add(new DateTime(2024, 1, 2, 9, 0, 0), 19.25, "e");
+        var second = new DataTable("Tramagal");
+        second.Columns.Add("Time", typeof(DateTime));
+        second.Columns.Add("Level", typeof(double));
+        second.Rows.Add(new DateTime(2024, 1, 1, 9, 0, 0), 2.5);
         string file = Path.GetTempFileName();
         var writer = new XLS_Writer();
-        writer.WriteSheet(new ArrayList { table }, "Q/Almourol", new ArrayList { "Almourol" });
+        writer.WriteSheet(new ArrayList { table, second }, "Q/Almourol", new ArrayList { "Almourol", "Tramagal" });
         writer.WriteFile(file);
 
         XNamespace ss = "urn:schemas-microsoft-com:office:spreadsheet";
@@ -148,7 +171,16 @@ public class RaldaNorTests : IClassFixture<Site>
         Assert.Equal("Q_Almourol", (string)sheet.Attribute(ss + "Name"));
         var rows = sheet.Element(ss + "Table").Elements(ss + "Row").ToList();
         Assert.Equal(3, rows.Count);
-        Assert.Equal("Almourol", rows[0].Value);
+        // Each header stands over the first column of its table: the second table's columns come first.
+        Assert.Equal(new[] { "1:Tramagal", "3:Almourol" }, rows[0].Elements(ss + "Cell").Select(c => (string)c.Attribute(ss + "Index") + ":" + c.Value));
+        Assert.All(rows[2].Elements(), e => Assert.Equal(ss + "Cell", e.Name));
         Assert.Contains(rows[2].Elements(ss + "Cell"), c => c.Value == "19.25");
+    }
+
+    [Fact]
+    public void EachSelectOfAPageIsReadOnItsOwn()
+    {
+        var page = new RaldaNor.html_Parser.HtmlData("<SELECT NAME=bacia>\n<OPTION VALUE=1>Tejo</OPTION></SELECT>\n<SELECT NAME=tipo>\n<OPTION VALUE=10>Fluviometrica</OPTION>\n </SELECT>\n");
+        Assert.Equal(new[] { "bacia", "tipo" }, page.OptionsCol.Cast<RaldaNor.html_Parser.select>().Select(s => s.key));
     }
 }

@@ -250,9 +250,9 @@ namespace RaldaNor.DB_Structure
 					}
 					try
 					{
-						Newrow[2]= Convert.ToDouble(temp3);
+						Newrow[2]= Convert.ToDouble(temp3, System.Globalization.CultureInfo.InvariantCulture);
 					}
-					catch(InvalidCastException)
+					catch(FormatException)
 					{
 						throw new BodyExeption("Unknown quantifier in Body: " + Regex.Match(temp3,@"(0-9)+",RegexOptions.IgnoreCase).Value);
 					}

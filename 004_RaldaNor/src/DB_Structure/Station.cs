@@ -169,7 +169,7 @@ namespace RaldaNor.DB_Structure
             string isoutDate = Regex.Replace(MyMatch.Value, "&TMIN=[0-9]{2}-[0-9]{2}-", "");
             if (System.Convert.ToInt32(isoutDate) < 1930)
             {
-                FinalUrl = Regex.Replace(url, "&TMIN=[0-9]{2}-[0-9]{2}-[0-9]{4}&", "&TMIN=01-01-1930&");
+                FinalUrl = Regex.Replace(url, "&TMIN=[0-9]{2}-[0-9]{2}-[0-9]{4}", "&TMIN=01-01-1930");
             }
             else
                 FinalUrl = url;
@@ -218,8 +218,10 @@ namespace RaldaNor.DB_Structure
             GetPosition(imputs);
 
             MyParameters = new ArrayList();
-           
-           BuildParameters(imputs, PBarParametros);
+           if (getParameters)
+           {
+               BuildParameters(imputs, PBarParametros);
+           }
         }
 
     }

@@ -258,6 +258,10 @@ namespace RaldaNor.UpdateDialogs
 		/// </summary>
 		private void rebindStationList()
 		{
+			// Binding the basin combo raises its index change before the type combo and the
+			// station view are set up.
+			if(this.CBtypes.SelectedItem == null || this.DVStation == null)
+				return;
 			DataRowView rwB = (DataRowView)this.CBbasins.SelectedItem;
 			int BIndex = (int)rwB.Row.ItemArray[0];
 

@@ -59,7 +59,7 @@ namespace RaldaNor.html_Parser
 		{
 			
 			
-			string parttern =  @"\<\s*SELECT(.\n*)+ \</\s*SELECT\s*\>";
+			string parttern =  @"\<\s*SELECT(.\n*)+?\</\s*SELECT\s*\>";
             MatchCollection matches = Regex.Matches(html_text , parttern, RegexOptions.IgnoreCase);
 		
 			foreach(Match mtc in matches)
@@ -118,9 +118,9 @@ namespace RaldaNor.html_Parser
 			
 		}
 		/// <summary>
-		/// Appends "name=value&amp;" for each input, e.g. base "x.cgi?" with inputs (A,"1") and
-		/// (B,"") gives "x.cgi?A=1&amp;B=0&amp;". An empty value becomes 0; a nameless input with a
-		/// value is skipped.
+		/// Appends "name=value&amp;" for each input, the value escaped for the URL, e.g. base
+		/// "x.cgi?" with inputs (A,"1") and (B,"") gives "x.cgi?A=1&amp;B=0&amp;". An empty value
+		/// becomes 0; a nameless input with a value is skipped.
 		/// </summary>
 		public void BuildComonUrl(string basicUrl)
 		{
@@ -133,7 +133,7 @@ namespace RaldaNor.html_Parser
 					ComonUrl = ComonUrl + dap.name.ToString() + "=0&";	
 				}
 				else if(dap.name != "")
-				    ComonUrl = ComonUrl + dap.name.ToString() + "=" + dap.valor.ToString() + "&";
+				    ComonUrl = ComonUrl + dap.name.ToString() + "=" + Uri.EscapeDataString(dap.valor) + "&";
 			}
 		}
 	}
