@@ -67,9 +67,15 @@ Public Class LanvaNiaToolTests
         Dim Hydro As New Hydrodynamic(Path.Combine(Data, "Hydrodynamic_1.dat"))
         Hydro.Show()
         Assert.Equal("0.25", Hydro.txtUpStream_CenterDif.Text)
-        ' Box fluxes left unticked stay off, whatever the path box holds.
-        Assert.False(Hydro.chkBoxFluxes.Checked)
         Hydro.Close()
+        ' Box fluxes left unticked stay off when the dialog opens again, whatever its path box holds.
+        Dim BoxFluxes As Boolean = True
+        UI.Answer(UI.OnForm(Of Hydrodynamic)(Sub(D)
+                                                   BoxFluxes = D.chkBoxFluxes.Checked
+                                                   D.ButtonCancel.PerformClick()
+                                               End Sub))
+        DoubleClickItem("Hydrodynamic")
+        Assert.False(BoxFluxes)
 
         ' Each dialog opens again in the same session with what it wrote: two surface properties
         ' (the first time it says that its file does not exist yet), one with HDF output and a 2-D

@@ -164,11 +164,13 @@ Partial Public Class Hydrodynamic
             If Me.chkStatistics.Checked Then
                 .GetDataStr("STATISTICS_FILE", Me.txtStatisticFile.Text)
             End If
-            ' BOXFLUXES has no checkbox key of its own. A non-empty path ticks chkBoxFluxes, and
-            ' that change enables the box controls through its handler. BOX_TIME_SERIE is read
-            ' only when there is a path.
-            .GetDataStr("BOXFLUXES", Me.txtBoxFluxFile.Text)
-            If Me.txtBoxFluxFile.Text <> "" Then
+            ' BOXFLUXES has no checkbox key of its own. The key with a non-empty path ticks
+            ' chkBoxFluxes, and that change enables the box controls through its handler; without
+            ' it the box is unticked, whatever the path box still holds from an earlier opening.
+            ' BOX_TIME_SERIE is read only when there is a path.
+            .GetDataStr("BOXFLUXES", Me.txtBoxFluxFile.Text, , NumLines)
+            Me.chkBoxFluxes.Checked = False
+            If NumLines = 1 And Me.txtBoxFluxFile.Text <> "" Then
                 Me.chkBoxFluxes.Checked = True
                 .GetDataLog("BOX_TIME_SERIE", Me.chkBoxTimeSeries.Checked)
             End If
@@ -178,8 +180,8 @@ Partial Public Class Hydrodynamic
                 .GetDataStr("DT_OUTPUT_TIME", Me.OutputOptions.txtDTOutputTime.Text)
             End If
 
-            ' OUTPUT_TIME is the only key read with a line count. NumLines = 1 means the key was
-            ' found, and it turns on HDF output. The value is split at its first space: "0 3600"
+            ' OUTPUT_TIME is read with a line count, as BOXFLUXES is. NumLines = 1 means the key
+            ' was found, and it turns on HDF output. The value is split at its first space: "0 3600"
             ' gives the first time "0" and the interval "3600", and Trim drops any extra spaces. A
             ' value with no space gives the first time alone and an empty interval.
             .GetDataStr("OUTPUT_TIME", ReadString, , NumLines)

@@ -78,8 +78,6 @@ Public Class Surface
                 AProperty.ShowDialog(Me)
             End If
         Next AProperty
-        ' The name may have changed in the dialog.
-        Update_ListBox()
     End Sub
 
     ''' <summary>
