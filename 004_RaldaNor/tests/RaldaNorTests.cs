@@ -4,7 +4,6 @@ using System.Data;
 using System.Globalization;
 using System.IO;
 using System.Linq;
-using System.Reflection;
 using System.Threading;
 using System.Windows.Forms;
 using System.Xml.Linq;
@@ -63,7 +62,7 @@ public class RaldaNorTests : IClassFixture<Site>
     {
         // Another build item chosen while the full build runs starts nothing and changes none of its options.
         Site.AnswerMessageBox("Yes");
-        typeof(Main).GetMethod("menuItem2_Click", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(window, new object[] { null, EventArgs.Empty });
+        Site.Menu(window, "menuItem2_Click", wait: false);
         var build = Site.Field<Thread>(window, "firstThread");
         Site.Menu(window, "menuItem3_Click_1");
         Assert.Same(build, Site.Field<Thread>(window, "firstThread"));

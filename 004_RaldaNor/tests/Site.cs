@@ -61,10 +61,11 @@ public class Site : IDisposable
         Execute("TRUNCATE bacias, tipoestacao, estacao, parametro, values RESTART IDENTITY");
     }
 
-    /// <summary>Runs a menu handler of the window, then waits for the operation it started.</summary>
-    public static void Menu(RaldaNor.Main window, string handler)
+    /// <summary>Runs a menu handler of the window, then (unless told not to) waits for the operation it started.</summary>
+    public static void Menu(RaldaNor.Main window, string handler, bool wait = true)
     {
         typeof(RaldaNor.Main).GetMethod(handler, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(window, new object[] { null, EventArgs.Empty });
+        if (!wait) return;
         var thread = (Thread)typeof(RaldaNor.Main).GetField("firstThread", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(window);
         if (thread != null) Assert.True(thread.Join(120000));
     }
