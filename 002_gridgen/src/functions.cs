@@ -17,7 +17,6 @@ namespace gridgen
         public static int ProgressValue;
         public static string ProgressMessage;
 
-        static SharedVariables() {}
         public SharedVariables() {}
     }
 }
