@@ -13,8 +13,6 @@ public static unsafe class Module
     const string Lib = "libhdf5_serial.so.103";
 
     static readonly List<long> ids = new List<long>();
-    static int* nativeInt = (int*)Marshal.AllocHGlobal(4);
-    static int* nativeFloat = (int*)Marshal.AllocHGlobal(4);
 
     static int Handle(long id)
     {
@@ -95,8 +93,8 @@ public static unsafe class Module
     public static int H5Tclose(int id) { return h5tclose(Id(id)); }
 
     /// <summary>The library's native int type, read after H5open has set it.</summary>
-    public static int* __imp_H5T_NATIVE_INT_g { get { *nativeInt = Native("H5T_NATIVE_INT_g"); return nativeInt; } }
-    public static int* __imp_H5T_NATIVE_FLOAT_g { get { *nativeFloat = Native("H5T_NATIVE_FLOAT_g"); return nativeFloat; } }
+    public static int H5T_NATIVE_INT_g { get { return Native("H5T_NATIVE_INT_g"); } }
+    public static int H5T_NATIVE_FLOAT_g { get { return Native("H5T_NATIVE_FLOAT_g"); } }
 
     static int Native(string variable)
     {

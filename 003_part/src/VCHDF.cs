@@ -266,20 +266,20 @@ public class VCHDF
         return Module.H5Tclose(type_id);
     }
 
-    public unsafe int H5T_NATIVE_INT_VB()
+    public int H5T_NATIVE_INT_VB()
     {
         // The library is opened first so the native type global is set before it is read; reading
         // it earlier may give an unset id.
         Module.H5open();
         // The returned type id comes from the library at run time, so it is fetched on each call
         // rather than held as a constant.
-        return *Module.__imp_H5T_NATIVE_INT_g;
+        return Module.H5T_NATIVE_INT_g;
     }
 
-    public unsafe int H5T_NATIVE_FLOAT_VB()
+    public int H5T_NATIVE_FLOAT_VB()
     {
         Module.H5open();
-        return *Module.__imp_H5T_NATIVE_FLOAT_g;
+        return Module.H5T_NATIVE_FLOAT_g;
     }
 
     /// <summary>
