@@ -26,16 +26,14 @@ namespace RaldaNor
 			myclient = new WebClient();
 			for (int i=0; i <10;  ++i)
 			{
-				int tries = i;
 				try{
 					mystream = new MemoryStream(myclient.DownloadData(url));
 					i=10;
 				}
 				catch(WebException)
 				{
-					if (tries < 9)
+					if (i < 9)
 					{
-						i=tries;
 						Thread.Sleep(5000);
 					}
 					else

@@ -476,9 +476,9 @@ namespace RaldaNor
                     // Value is read before PerformStep, so the first station shows as "0 of N".
                     label_Bacia.Text    = "Updating Station " + this.PBarEstacoes.Value.ToString() + " of " + this.PBarEstacoes.Maximum.ToString();
                     this.TextB.Text="";
-                    DB_Structure.Station stub = new DB_Structure.Station() ;
-                    stub.UPdateStation(IDstation, this.getParameters, this.db, this.PBarParametros);
-                    StationsList.Add(stub);
+                    DB_Structure.Station station = new DB_Structure.Station() ;
+                    station.UPdateStation(IDstation, this.getParameters, this.db, this.PBarParametros);
+                    StationsList.Add(station);
                     this.PBarEstacoes.PerformStep();
                     // The list is flushed once it exceeds 10, so writes happen in batches of 11
                     // stations.

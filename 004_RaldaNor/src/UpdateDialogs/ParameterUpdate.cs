@@ -312,16 +312,16 @@ namespace RaldaNor.UpdateDialogs
 				int selectID = (int)rwStatioID.Row.ItemArray[0];
 				DataRow[] foundStations = rwStatioID.Row.GetChildRows("Parameters");
 				
-				foreach(DataRow sTationarameter in foundStations)
+				foreach(DataRow stationParameter in foundStations)
 				{
-					string filter = "tipoparametro = '" + ((string)sTationarameter[2]).Replace("'", "''") + "'";
+					string filter = "tipoparametro = '" + ((string)stationParameter[2]).Replace("'", "''") + "'";
 					DataRow[] foundR = MyDistinct.Select(filter);
 					if(foundR.Length == 0)
 					{
 						DataRow myRW = MyDistinct.NewRow();
-						for(int inp=0; inp<sTationarameter.ItemArray.Length;inp++)
+						for(int inp=0; inp<stationParameter.ItemArray.Length;inp++)
 						{
-							myRW[inp] = sTationarameter[inp];
+							myRW[inp] = stationParameter[inp];
 						}
 						MyDistinct.Rows.Add(myRW);
 					}

@@ -130,10 +130,10 @@ namespace RaldaNor.html_Parser
 			{
 				if(dap.valor == "")
 				{
-					ComonUrl = ComonUrl + dap.name.ToString() + "=0&";	
+					ComonUrl = ComonUrl + dap.name + "=0&";	
 				}
 				else if(dap.name != "")
-				    ComonUrl = ComonUrl + dap.name.ToString() + "=" + Uri.EscapeDataString(dap.valor) + "&";
+				    ComonUrl = ComonUrl + dap.name + "=" + Uri.EscapeDataString(dap.valor) + "&";
 			}
 		}
 	}
