@@ -52,21 +52,21 @@ Public Class TimeSerieEditor
     End Sub
 
     Private Sub ReadCommandLine()
-        Dim TemDir As String
+        Dim CmdLine As String
         ' Command() holds everything after the program name, or an empty string when started
         ' without arguments.
-        TemDir = Command()
+        CmdLine = Command()
 
-        If TemDir <> vbNullString Then
+        If CmdLine <> vbNullString Then
 
             ' A quote anywhere makes the whole text count as one quoted path; only the first and
             ' last characters are dropped, e.g. "C:\a b\x.srw" becomes C:\a b\x.srw.
-            If InStr(TemDir, Chr(34)) Then
-                TemDir = TemDir.Remove(0, 1)
-                TemDir = TemDir.Remove(Len(TemDir) - 1, 1)
-                AddNewTimeSerie(TemDir)
+            If InStr(CmdLine, Chr(34)) Then
+                CmdLine = CmdLine.Remove(0, 1)
+                CmdLine = CmdLine.Remove(Len(CmdLine) - 1, 1)
+                AddNewTimeSerie(CmdLine)
             Else
-                AddNewTimeSerie(TemDir)
+                AddNewTimeSerie(CmdLine)
             End If
 
         End If
@@ -155,8 +155,6 @@ Public Class TimeSerieEditor
             seriesX = 0
 
             Dim TimeSerie As TimeSerie
-            Dim PropertyEnumerator As IEnumerator
-            Dim ItemEnumerator As IEnumerator
             Dim PropertiesNames, ItemObject As Object
             Dim TimeAxis(), DataAxis() As Object
             Dim User_P, Z, Z1, Z2, Z3, Z4 As Integer
@@ -282,7 +280,6 @@ Public Class TimeSerieEditor
         Dim Node As TreeNode
         Dim TS As TimeSerie
         Dim PropertyNames As Object
-        Dim PropertyEnumerator As IEnumerator
 
         ' ListProperties is filled only when a node under the root has the series' text.
         ' ListAllProperties lists checked items of every series in collection order, duplicates
@@ -567,8 +564,6 @@ Public Class TimeSerieEditor
 
                 .Charts.Add()
 
-                Dim ChartSpaceConst
-                ChartSpaceConst = .Constants
                 .Charts(0).Type = OWC10.ChartChartTypeEnum.chChartTypeScatterLine
 
                 .Charts(0).HasLegend = True
