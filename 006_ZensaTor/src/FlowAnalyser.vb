@@ -42,13 +42,13 @@ Public Class FlowAnalyser
             UpdateLabelText("Statistic Calculations (Daily Averaged Values)")
             DoStatistics(XDay, YDay, LblDayObsAvg, LblDayModAvg, LblDayBias, LblDayRMSE, LblDayR2, LblDayME)
         Else
-            MsgBox("No daily values available", 64, "Daily Values")
+            MsgBox("No daily values available", MsgBoxStyle.Information, "Daily Values")
         End If
         If XMonth.Count > 1 Then
             UpdateLabelText("Statistic Calculations (Monthly Averaged Values)")
             DoStatistics(XMonth, YMonth, LblMonthObsAvg, LblMonthModAvg, LblMonthBias, LblMonthRMSE, LblMonthR2, LblMonthME)
         Else
-            MsgBox("No monthly values available", 64, "Monthly Values")
+            MsgBox("No monthly values available", MsgBoxStyle.Information, "Monthly Values")
         End If
 
         ProgressBar1.Minimum = 1
@@ -72,20 +72,20 @@ Public Class FlowAnalyser
     End Sub
 
     ''' <summary>
-    ''' ModTS is read from the observed file and ObsTS from the model file. Samples are taken at the
-    ''' observed file's own instants, and the model value is interpolated at each of them.
+    ''' Samples are taken at the observed file's own instants (ObsTS), and the model value (ModTS) is
+    ''' interpolated at each of them.
     ''' </summary>
     Private Sub CollectValues(ByRef WrongDates As Boolean)
-        Dim ModTS As New Mohid_Base.ReadMohidTimeSerie(ReadFileObserved.File)
-        Dim ObsTS As New Mohid_Base.ReadMohidTimeSerie(ReadFileModel.File)
+        Dim ObsTS As New Mohid_Base.ReadMohidTimeSerie(ReadFileObserved.File)
+        Dim ModTS As New Mohid_Base.ReadMohidTimeSerie(ReadFileModel.File)
 
         WrongDates = False
         ' The chosen period must overlap both series. If it does not, the method leaves before any
         ' collection is filled.
-        If ModTS.InitialDate > EndDate.Value Then WrongDates = True
         If ObsTS.InitialDate > EndDate.Value Then WrongDates = True
-        If ModTS.EndDate < StartDate.Value Then WrongDates = True
+        If ModTS.InitialDate > EndDate.Value Then WrongDates = True
         If ObsTS.EndDate < StartDate.Value Then WrongDates = True
+        If ModTS.EndDate < StartDate.Value Then WrongDates = True
         If WrongDates = True Then Exit Sub
 
         Dim ActualDate As Date = StartDate.Value
@@ -107,11 +107,11 @@ Public Class FlowAnalyser
         Dim ObservedCounterMonth As Double = 0
         Dim ObservedSumMonth As Double = 0
         '--------------------------------------------------------------------------------
-        While StartDate.Value > ModTS.DateTime(Index)   'Find the Index for the start date
+        While StartDate.Value > ObsTS.DateTime(Index)   'Find the Index for the start date
             Index += 1
         End While
         Dim StartIndex As Integer = Index
-        While Index < ModTS.Size AndAlso EndDate.Value > ModTS.DateTime(Index) 'Find the Index for the end date
+        While Index < ObsTS.Size AndAlso EndDate.Value > ObsTS.DateTime(Index) 'Find the Index for the end date
             Index += 1
         End While
         ' EndIndex is the first instant at or after EndDate, so the last sample may lie after
@@ -125,11 +125,11 @@ Public Class FlowAnalyser
         ProgressBar1.Step = 1
 
         For Index = StartIndex To EndIndex
-            ActualDate = ModTS.DateTime(Index)
-            ModTS.GetTimeSeriesValue(ActualDate, ComboObserved.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
+            ActualDate = ObsTS.DateTime(Index)
+            ObsTS.GetTimeSeriesValue(ActualDate, ComboObserved.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
             ValueObserved = InterpolateValueInTime(ActualDate, DateModel1, Value1, DateModel2, Value2)
 
-            ObsTS.GetTimeSeriesValue(ActualDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
+            ModTS.GetTimeSeriesValue(ActualDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
             ValueModel = InterpolateValueInTime(ActualDate, DateModel1, Value1, DateModel2, Value2)
 
             XAll.Add(New ValuePair(ActualDate, ValueObserved))
@@ -162,7 +162,7 @@ Public Class FlowAnalyser
                     'Search for first val in the model TS that has the same day
                     Dim IndexTime As Integer = 1
                     ' The search restarts from the first record for every bucket.
-                    While IndexTime <= ObsTS.Size AndAlso SelectedDate > ObsTS.DateTime(IndexTime)
+                    While IndexTime <= ModTS.Size AndAlso SelectedDate > ModTS.DateTime(IndexTime)
                         IndexTime += 1
                     End While
 
@@ -171,9 +171,9 @@ Public Class FlowAnalyser
                     ' The observed counter is reused to count model instants. If no model instant
                     ' falls in the window, the Double division 0/0 stores NaN in YDay.
                     ObservedCounterDay = 0
-                    While IndexTime <= ObsTS.Size AndAlso SelectedDateFinish > ObsTS.DateTime(IndexTime)
-                        Dim ActualModelDate As Date = ObsTS.DateTime(IndexTime)
-                        ObsTS.GetTimeSeriesValue(ActualModelDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
+                    While IndexTime <= ModTS.Size AndAlso SelectedDateFinish > ModTS.DateTime(IndexTime)
+                        Dim ActualModelDate As Date = ModTS.DateTime(IndexTime)
+                        ModTS.GetTimeSeriesValue(ActualModelDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
                         ValueModel = InterpolateValueInTime(ActualModelDate, DateModel1, Value1, DateModel2, Value2)
                         ModelDailyValue += ValueModel
                         ObservedCounterDay += 1
@@ -214,16 +214,16 @@ Public Class FlowAnalyser
                     XMonth.Add(New ValuePair(SelectedDate, ObservedSumMonth / ObservedCounterMonth))
                     Dim IndexTime As Integer = 1
                     'Seach for first val in the model TS that has the same month
-                    While IndexTime <= ObsTS.Size AndAlso SelectedDate > ObsTS.DateTime(IndexTime)
+                    While IndexTime <= ModTS.Size AndAlso SelectedDate > ModTS.DateTime(IndexTime)
                         IndexTime += 1
                     End While
 
                     'Modeled
                     ModelMonthlyValue = 0
                     ObservedCounterMonth = 0
-                    While IndexTime <= ObsTS.Size AndAlso SelectedDateFinish > ObsTS.DateTime(IndexTime)
-                        Dim ActualModelDate As Date = ObsTS.DateTime(IndexTime)
-                        ObsTS.GetTimeSeriesValue(ActualModelDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
+                    While IndexTime <= ModTS.Size AndAlso SelectedDateFinish > ModTS.DateTime(IndexTime)
+                        Dim ActualModelDate As Date = ModTS.DateTime(IndexTime)
+                        ModTS.GetTimeSeriesValue(ActualModelDate, ComboModel.SelectedIndex, DateModel1, Value1, DateModel2, Value2)
                         ValueModel = InterpolateValueInTime(ActualModelDate, DateModel1, Value1, DateModel2, Value2)
                         ModelMonthlyValue += ValueModel
                         ObservedCounterMonth += 1
@@ -352,7 +352,7 @@ Public Class FlowAnalyser
         Dim FormatInfo As NumberFormatInfo = Culture.NumberFormat
         FormatInfo.NumberDecimalSeparator = "."
         FormatInfo.NumberGroupSeparator = ","
-        FormatInfo.NumberDecimalDigits = "5"
+        FormatInfo.NumberDecimalDigits = 5
         TextBox.Text = Value.ToString("N", FormatInfo)
     End Sub
 
@@ -420,7 +420,7 @@ Public Class FlowAnalyser
             If TS.InitialDate > StartDate.Value Then StartDate.Value = TS.InitialDate
             If TS.EndDate < EndDate.Value Then EndDate.Value = TS.EndDate
         Catch ex As Exception
-            MsgBox("Invalid Time Serie", 16, "Erro")
+            MsgBox("Invalid Time Serie", MsgBoxStyle.Critical, "Erro")
             Exit Sub
         End Try
     End Sub
