@@ -6,11 +6,6 @@ Imports System.ComponentModel
 Partial Public Class Hydrodynamic
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-
-#End Region
-
     Private Sub ComboBarotropicRadiation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBarotropicRadiation.SelectedIndexChanged
         ' Matches the item's displayed text, not its index, so renaming the "3" entry breaks this;
         ' any other text, including empty, disables both controls.
