@@ -200,8 +200,7 @@ Public Class MPIOptions
             Dim objectQuery As New ObjectQuery(query)
 
             Dim enumOptions As New System.Management.EnumerationOptions()
-            Dim timeoutVariable As TimeSpan = TimeSpan.FromMilliseconds(100)
-            enumOptions.Timeout = timeoutVariable
+            enumOptions.Timeout = TimeSpan.FromMilliseconds(100)
             ' Connect to the remote computer by using
             ' The specified scope (namespace), query, and credentials.
             Dim searcher As New ManagementObjectSearcher(scope, objectQuery, enumOptions)

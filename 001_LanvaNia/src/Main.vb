@@ -686,12 +686,12 @@ Public Class Main
             End If
         End If
         If RemoveBrother Then
-            Dim BageNode As myTreeNode = Currnode.NextNode
-            If Not IsNothing(BageNode) Then
-                If BageNode.TreeType = TreeNodeType.Simulation Then
-                    RemoveChildSimulations(BageNode, True, DeleteFiles)
-                ElseIf BageNode.TreeType = TreeNodeType.Run Then
-                    RemoveChildRuns(BageNode, True, DeleteFiles)
+            Dim BrotherNode As myTreeNode = Currnode.NextNode
+            If Not IsNothing(BrotherNode) Then
+                If BrotherNode.TreeType = TreeNodeType.Simulation Then
+                    RemoveChildSimulations(BrotherNode, True, DeleteFiles)
+                ElseIf BrotherNode.TreeType = TreeNodeType.Run Then
+                    RemoveChildRuns(BrotherNode, True, DeleteFiles)
                 End If
             End If
         End If
@@ -732,9 +732,9 @@ Public Class Main
             RemoveChildRuns(ChildNode, True, DeleteFiles)
         End If
         If RemoveBrothers Then
-            Dim BageNode As myTreeNode = CurrNode.NextNode
-            If Not IsNothing(BageNode) Then
-                RemoveChildRuns(BageNode, True, DeleteFiles)
+            Dim BrotherNode As myTreeNode = CurrNode.NextNode
+            If Not IsNothing(BrotherNode) Then
+                RemoveChildRuns(BrotherNode, True, DeleteFiles)
             End If
         End If
         Dim count As Integer = 0
@@ -839,7 +839,6 @@ Public Class Main
 
     Private Sub mnuTimeSerieEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTimeSerieEdit.Click
         If File.Exists(lOptions.GarveTro) Then
-            Dim letsrun As Process = New Process
             Process.Start(lOptions.GarveTro)
         Else
             MsgBox("Can't locate GarveTro" & Chr(13) & "Check the Project Options", vbOKOnly + MsgBoxStyle.Exclamation, "Error")
@@ -971,7 +970,6 @@ Public Class Main
 
     Private Sub mnuBathymViewer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBathymViewer.Click
         If File.Exists(lOptions.MohidGIS) Then
-            Dim letsrun As Process = New Process
             Process.Start(lOptions.MohidGIS)
         Else
             MsgBox("Can't locate Mohid GIS" & Chr(13) & "Check the Project Options", vbOKOnly + MsgBoxStyle.Exclamation, "Error")
@@ -980,7 +978,6 @@ Public Class Main
 
     Private Sub mnuHDF5Viewer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHDF5Viewer.Click
         If File.Exists(lOptions.MohidPost) Then
-            Dim letsrun As Process = New Process
             Process.Start(lOptions.MohidPost)
         Else
             MsgBox("Can't locate Mohid Post" & Chr(13) & "Check the Project Options", vbOKOnly + MsgBoxStyle.Exclamation, "Error")
@@ -1698,7 +1695,6 @@ Public Class Main
 
     Private Sub mnuScheduler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuScheduler.Click
         If File.Exists(lOptions.MohidScheduler) Then
-            Dim letsrun As Process = New Process
             Process.Start(lOptions.MohidScheduler)
         Else
             MsgBox("Can't locate Mohid Scheduler" & Chr(13) & "Check the Project Options", vbOKOnly + MsgBoxStyle.Exclamation, "Error")

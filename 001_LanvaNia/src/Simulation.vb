@@ -1,5 +1,5 @@
 ''' <summary>
-''' Dialog for one run. The caller sets SimulationType and the file paths before showing it, and
+''' Dialog for one simulation. The caller sets SimulationType and the file paths before showing it, and
 ''' reads them back after OK.
 ''' </summary>
 Public Class Simulation
@@ -18,7 +18,7 @@ Public Class Simulation
     Public SimID As Integer         'RUN0001 goes in as 1
     Public PrevID As Integer
     Public SimDir As String         'The actual directory in Windows
-    Public TNode As New myTreeNode(2, 0, 0, "Simulation")
+    Public TNode As New myTreeNode(TreeNodeType.Simulation, 0, 0, "Simulation")
     Public Runs As New Collection
     Public DlgImagesToCreate As New ImagesToCreate
     Public DlgTidalChartsToCreate As New TidalChartsToCreate
