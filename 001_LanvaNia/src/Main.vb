@@ -155,7 +155,7 @@ Public Class Main
                 ' Opened with no sharing to test that no other process holds the file. A failure
                 ' is shown and the load stops there.
                 Dim fStream As FileStream = New FileStream(lProject.ProjectFile, FileMode.OpenOrCreate, _
-                                                           FileAccess.ReadWrite, 0)
+                                                           FileAccess.ReadWrite, FileShare.None)
                 fStream.Close()
             Catch ex As Exception
                 FileErr = True
@@ -170,7 +170,7 @@ Public Class Main
                 ' before it.
                 Dim DataF As EnterData = New EnterData(lProject.ProjectFile)
                 Dim ProjectStream As FileStream = New FileStream(lProject.ProjectFile, FileMode.OpenOrCreate, _
-                                                       FileAccess.ReadWrite, 0)
+                                                       FileAccess.ReadWrite, FileShare.None)
                 ' FS keeps that lock for the session. It is closed before the file is deleted on
                 ' save, on close and on exit, and reopened after each save.
                 Me.FS = ProjectStream
@@ -358,7 +358,7 @@ Public Class Main
         DataF.Finish()
         ProjectFileUpToDate = True
         ' Reopened with no sharing to lock the project file again until the next save or close.
-        fStream = New FileStream(lProject.ProjectFile, FileMode.OpenOrCreate, FileAccess.ReadWrite, 0)
+        fStream = New FileStream(lProject.ProjectFile, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
         FS = fStream
     End Sub
     Private Sub WriteDescription(ByVal DataFile As OutData, ByVal Description As String)
